@@ -1,0 +1,452 @@
+Imports System.IO
+Imports System.Xml.Serialization
+
+Public Class ResultFile
+    Private _FileName As String = ""
+    Private _ds As DataSet
+    Public ReadOnly Property FileName() As String
+        Get
+            Return _FileName
+        End Get
+    End Property
+
+    Public ReadOnly Property Data() As DataTable
+        Get
+            Return _ds.Tables("Data")
+        End Get
+    End Property
+
+    Public Sub SetupFile(ByVal pFileName As String)
+        _FileName = pFileName
+        _ds = New DataSet
+        Dim dt As New DataTable("Data")
+        dt.Columns.Add(New DataColumn("Server", System.Type.GetType("System.String")))
+        dt.Columns.Add(New DataColumn("Port", System.Type.GetType("System.String")))
+        dt.Columns.Add(New DataColumn("DateTime", System.Type.GetType("System.DateTime")))
+        dt.Columns.Add(New DataColumn("TotalLogins", System.Type.GetType("System.Int32")))
+        dt.Columns.Add(New DataColumn("TotalJobs", System.Type.GetType("System.Int32")))
+        dt.Columns.Add(New DataColumn("TotalModules", System.Type.GetType("System.Int32")))
+        Try
+        Catch ex As Exception
+
+        End Try
+        _ds.Tables.Add(dt)
+        ' A file that loads replaces the DataSet just built. If loading fails, the empty table
+        ' stays.
+        ReadFile()
+    End Sub
+
+    ''' <summary>
+    ''' Appends a row stamped with the current time. Earlier rows for the same server and port are
+    ''' kept.
+    ''' </summary>
+    Public Sub ReplaceRow(ByVal pServer As String,
+                          ByVal pPort As String,
+                          ByVal pTotalLogins As Int32,
+                          ByVal pTotalJobs As Int32,
+                          ByVal pTotalModules As Int32)
+
+        Try
+            Dim dr As DataRow
+            dr = _ds.Tables("Data").NewRow
+            dr("Server") = pServer
+            dr("Port") = pPort
+            dr("DateTime") = Now
+            dr("TotalLogins") = pTotalLogins
+            dr("TotalJobs") = pTotalJobs
+            dr("TotalModules") = pTotalModules
+            _ds.Tables("Data").Rows.Add(dr)
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    Public Sub WriteFile()
+        Try
+            ' Overwrites the whole file. Write errors are swallowed.
+            Dim sw As New StreamWriter(_FileName)
+            Dim xmlWrite As New XmlSerializer(_ds.GetType)
+            xmlWrite.Serialize(sw, _ds)
+            sw.Close()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Public Sub ReadFile()
+        Try
+            If File.Exists(_FileName) Then
+                Dim xmlRead As New XmlSerializer(_ds.GetType)
+                Dim fs As FileStream = New FileStream(_FileName, FileMode.Open)
+                _ds = xmlRead.Deserialize(fs)
+                fs.Close()
+                AddNewColumns()
+            End If
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Public Sub AddNewColumns()
+    End Sub
+
+    ''' <summary>
+    ''' Fills dr's initial, latest and weekday-average counts from the snapshots whose Server equals
+    ''' dr's Name and whose Port equals dr's Port. InitCounts True resets the baseline to the latest
+    ''' snapshot.
+    ''' </summary>
+    Public Sub UpdateCustomerCounts(ByRef dr As DataRow, ByVal InitCounts As Boolean)
+
+        Dim dr_lastdate As DataRow = _ds.Tables("Data").NewRow
+        Dim dr_intdate As DataRow = _ds.Tables("Data").NewRow
+
+        ' dr_intdate ends up referring to a row inside the table, not a copy, so later edits to it
+        ' rewrite that stored snapshot. dr_lastdate is a detached copy made through ItemArray.
+        For Each mydr As DataRow In _ds.Tables("Data").Rows
+            Try
+                Dim dttest As Date = CDate(String.Format("{0:MM/dd/yyyy}", CDate(mydr("DateTime").ToString())))
+                If mydr("Server").ToString = dr("Name").ToString And
+                    mydr("Port").ToString = dr("Port").ToString Then
+                    If dr_intdate Is Nothing Then dr_intdate = mydr
+                    If dr_lastdate Is Nothing Then dr_lastdate.ItemArray = mydr.ItemArray.Clone()
+                    'find the oldest set of counts if there is more then one-->dr_intdate
+                    If dr_intdate.IsNull("DateTime") Then
+                        dr_intdate = mydr
+                    ElseIf CDate(mydr("DateTime")) < CDate(dr_intdate("DateTime")) Or
+                        CInt(dr_intdate("TotalLogins")) > CInt(mydr("TotalLogins")) Or
+                        dr_intdate("TotalLogins") Is DBNull.Value Then
+
+                        ' A row also replaces the current pick when it has fewer TotalLogins, even
+                        ' if it is newer, so the pick depends on row order as well as on date.
+                        dr_intdate = mydr
+                    End If
+                    'find the most recent set of counts in there are mulitple- dr_lastdate
+                    If dr_lastdate.IsNull("DateTime") Then
+                        dr_lastdate.ItemArray = mydr.ItemArray.Clone()
+                    ElseIf CDate(mydr("DateTime")) > CDate(dr_lastdate("DateTime")) Then
+                        dr_lastdate.ItemArray = mydr.ItemArray.Clone()
+                    End If
+                End If
+            Catch ex As Exception
+                If mydr.RowState <> DataRowState.Deleted Then MsgBox("here")
+            End Try
+        Next
+        ' Commits pending changes, which also removes rows marked deleted.
+        _ds.AcceptChanges()
+        ' Any failure from here on is swallowed, leaving dr with whichever fields were already
+        ' set.
+        Try
+            ' With no snapshot for this server and port, dr is left unchanged.
+            If dr_intdate("DateTime") Is DBNull.Value Then Exit Sub 'no counts yet
+
+            ' When a counter went down, the oldest value is set to the latest one, so that per-day
+            ' figure is 0 instead of negative. This writes into the stored row, and the
+            ' AcceptChanges below commits it.
+            If Not InitCounts Then
+                'check to see if the counts were decremented
+                If Val(dr_intdate("TotalLogins")) > Val(dr_lastdate("TotalLogins")) Then _
+                    dr_intdate("TotalLogins") = dr_lastdate("TotalLogins")
+                If Val(dr_intdate("TotalJobs")) > Val(dr_lastdate("TotalJobs")) Then _
+                    dr_intdate("TotalJobs") = dr_lastdate("TotalJobs")
+                If Val(dr_intdate("TotalModules")) > Val(dr_lastdate("TotalModules")) Then _
+                    dr_intdate("TotalModules") = dr_lastdate("TotalModules")
+            End If
+            ' A reset makes the latest snapshot the new baseline, both in dr and in the stored
+            ' oldest row, so every per-day figure on this call is 0.
+            If InitCounts Then
+                dr("InitDate") = dr_lastdate("DateTime")
+                dr("InitLogin") = dr_lastdate("TotalLogins")
+                dr("InitJob") = dr_lastdate("TotalJobs")
+                dr("InitModule") = dr_lastdate("TotalModules")
+
+                dr_intdate("DateTime") = dr_lastdate("DateTime")
+                dr_intdate("TotalLogins") = dr_lastdate("TotalLogins")
+                dr_intdate("TotalJobs") = dr_lastdate("TotalJobs")
+                dr_intdate("TotalModules") = dr_lastdate("TotalModules")
+            Else
+                dr("InitDate") = dr_intdate("DateTime")
+                dr("InitLogin") = dr_intdate("TotalLogins")
+                dr("InitJob") = dr_intdate("TotalJobs")
+                dr("InitModule") = dr_intdate("TotalModules")
+            End If
+
+            dr_intdate.AcceptChanges()
+            dr("LastDate") = dr_lastdate("DateTime")
+            dr("LastLogin") = dr_lastdate("TotalLogins")
+            dr("LastJob") = dr_lastdate("TotalJobs")
+            dr("LastModule") = dr_lastdate("TotalModules")
+
+            Dim myindex As Integer = 0
+            Dim iDayDiff As Integer
+            ' Days drops the partial day, so Monday 10:00 to Wednesday 09:00 is 1 day and iDayDiff
+            ' is 2.
+            iDayDiff = (CDate(dr_lastdate("DateTime")) - CDate(dr_intdate("DateTime"))).Days + 1
+            'If dr_lastdate date is equal to today and the time is less than 0800- subtract one day
+            If CDate(String.Format("{0:MM/dd/yyyy}", CDate(dr_lastdate("DateTime")))) = CDate(String.Format("{0:MM/dd/yyyy}", Now)) And
+                String.Format("{0:HHmm}", Now) < "0800" Then
+                ' The fixed-width HHmm strings compare in time order, so before 08:00 today's
+                ' snapshot does not count as a full day.
+                iDayDiff -= 1
+            End If
+            ' Runs from 0 to iDayDiff inclusive, so iDayDiff + 1 calendar days are checked. Oldest
+            ' Monday 10:00 and latest Wednesday 11:00 give Days 2 and iDayDiff 3, and Monday to
+            ' Thursday counts as 4 weekdays.
+            For iLoopDate As Integer = 0 To iDayDiff
+                Dim loopDay As DayOfWeek = CDate(dr_intdate("DateTime")).AddDays(iLoopDate).DayOfWeek
+                If loopDay <> DayOfWeek.Saturday And loopDay <> DayOfWeek.Sunday Then
+                    myindex += 1
+                End If
+            Next
+            ' A span holding only Saturday and Sunday gives 0 weekdays. 1 is used instead so the
+            ' divisions below are never by zero.
+            If myindex = 0 Then myindex = 1
+            dr("TotalDays") = myindex
+            ' Integer / gives a Double, and Math.Round rounds halves to even, so 5 logins over 2
+            ' days stores 2.
+            dr("LoginsPerDay") = Math.Round((CInt(dr_lastdate("TotalLogins")) - CInt(dr_intdate("TotalLogins"))) / myindex)
+            ' Figures below 0 or above 5000 are still stored. The message only warns.
+            If Val(dr("LoginsPerDay").ToString()) > 5000 Or Val(dr("LoginsPerDay").ToString()) < 0 Then MsgBox("LoginsPerDay out of range>" & dr("LoginsPerDay").ToString() & " for " & dr("Server").ToString & ". LastDR TotalLogins:" & dr_lastdate("TotalLogins").ToString & ". IDR TotalLogins:" & dr_intdate("TotalLogins").ToString & ". days:" & myindex)
+            dr("JobsPerDay") = Math.Round((CInt(dr_lastdate("TotalJobs")) - CInt(dr_intdate("TotalJobs"))) / myindex)
+            If Val(dr("JobsPerDay").ToString()) > 5000 Or Val(dr("JobsPerDay").ToString()) < 0 Then MsgBox("JobsPerDay out of range>" & dr("JobsPerDay").ToString() & " for " & dr("Server").ToString & ". LastDR totaljobs:" & dr_lastdate("TotalJobs").ToString & ". IDR totaljobs:" & dr_intdate("TotalJobs").ToString & ". days:" & myindex)
+            If CInt(dr_lastdate("TotalModules")) < CInt(dr_intdate("TotalModules")) Then MsgBox("crap")
+            dr("ModulesPerDay") = Math.Round((CInt(dr_lastdate("TotalModules")) - CInt(dr_intdate("TotalModules"))) / myindex)
+            If Val(dr("ModulesPerDay").ToString()) > 5000 Or Val(dr("ModulesPerDay").ToString()) < 0 Then MsgBox("ModulesPerDay out of range(max?2000>" & dr("ModulesPerDay").ToString() & " for " & dr("Server").ToString)
+            dr.AcceptChanges()
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' "*NONE*" matches any value, so a call with no arguments clears every row. Deletions are
+    ''' final in memory only, because nothing is written to the file here.
+    ''' </summary>
+    Public Sub ClearOldLogInfo(Optional ByVal cusserver As String = "*NONE*", Optional ByVal cusport As String = "*NONE*")
+        'delete all entries in the resultfile for the current server and port
+        Dim removed As Int32 = 0
+        MsgBox("ClearOldLogInfo Resultfile rows>" & _ds.Tables("Data").Rows.Count)
+        ' Walks backwards so that a removed row does not shift the indexes still to be visited.
+        For iDelete As Integer = _ds.Tables("Data").Rows.Count - 1 To 0 Step -1
+            Try
+                If (_ds.Tables("Data").Rows(iDelete)("Server").ToString = cusserver Or cusserver = "*NONE*") _
+                    And (_ds.Tables("Data").Rows(iDelete)("Port").ToString = cusport Or cusport = "*NONE*") Then
+                    Try
+                        _ds.Tables("Data").Rows(iDelete).Delete()
+                        removed += 1
+                    Catch ex As Exception
+
+                    End Try
+                End If
+            Catch ex As Exception
+
+            End Try
+        Next
+        _ds.AcceptChanges()
+        MsgBox("ClearOldLogInfo rows deleted>" & removed & "<remaining>" & _ds.Tables("Data").Rows.Count)
+    End Sub
+
+End Class
+
+Public Class DataFile
+
+    Private _FileName As String = ""
+    Private _ds As DataSet
+
+    Public ReadOnly Property FileName() As String
+        Get
+            Return _FileName
+        End Get
+    End Property
+
+    Public ReadOnly Property Data() As DataTable
+        Get
+            Return _ds.Tables("Data")
+        End Get
+    End Property
+
+    Public Sub SetupFile(ByVal pFileName As String)
+        If _ds IsNot Nothing Then
+            _ds.Clear()
+        End If
+        ' The name ends with the date and the 24-hour time to the second, so each setup normally
+        ' points at a new file and ReadFile finds nothing.
+        _FileName = pFileName & "_" &
+        String.Format("{0:yyyyMMdd}", Now.Date) & "_" &
+        String.Format("{0:00}", Now.Hour) &
+        String.Format("{0:00}", Now.Minute) &
+        String.Format("{0:00}", Now.Second) &
+        ".xml"
+        _ds = New DataSet
+        Dim dt As New DataTable("Data")
+        dt.Columns.Add(New DataColumn("Line", System.Type.GetType("System.Int32")))
+        dt.Columns.Add(New DataColumn("Desc", System.Type.GetType("System.String")))
+        _ds.Tables.Add(dt)
+        ReadFile()
+    End Sub
+
+    Public Sub AddRow(ByVal pDesc As String)
+
+        Dim dr As DataRow
+        dr = _ds.Tables("Data").NewRow
+        ' Line numbers are 1-based and follow the row count at the time of adding.
+        dr("Line") = _ds.Tables("Data").Rows.Count + 1
+        dr("Desc") = pDesc
+        _ds.Tables("Data").Rows.Add(dr)
+
+    End Sub
+
+    Public Sub WriteFile()
+        Try
+            Dim sw As New StreamWriter(_FileName)
+            Dim xmlWrite As New XmlSerializer(_ds.GetType)
+            xmlWrite.Serialize(sw, _ds)
+            sw.Close()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Public Sub ReadFile()
+        Try
+            If File.Exists(_FileName) Then
+                Dim xmlRead As New XmlSerializer(_ds.GetType)
+                Dim fs As FileStream = New FileStream(_FileName, FileMode.Open)
+                _ds = xmlRead.Deserialize(fs)
+                fs.Close()
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Public Sub WriteResults(ByVal pRF As ResultFile, ByVal pServer As String, ByVal pPort As String)
+        Try
+            Dim TotalLogins As Int32 = GetTotalLogins()
+            Dim TotalJobs As Int32 = GetTotalJobs()
+            Dim TotalModules As Int32 = GetTotalModules()
+            ' Each call appends a new snapshot and saves the result file at once.
+            pRF.ReplaceRow(pServer, pPort, TotalLogins, TotalJobs, TotalModules)
+            pRF.WriteFile()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sums characters 47 to 55 of lines longer than 70 that lie between the line holding
+    ''' "D1,LAST-LOGIN-TIME," and the one holding "S=D-SETTINGS". Without the end marker the
+    ''' function falls through and returns 0.
+    ''' </summary>
+    Private Function GetTotalLogins() As Int32
+        Try
+            Dim dstr As String
+            Dim lToLoad As Boolean = False
+            Dim iCountLogins As Int32 = 0
+            For Each dr As DataRow In _ds.Tables("Data").Rows
+                dstr = dr("Desc").ToString
+                If dstr.Contains("D1,LAST-LOGIN-TIME,") Then
+                    lToLoad = True
+                ElseIf dstr.Contains("S=D-SETTINGS") Then
+                    lToLoad = False
+                    Return iCountLogins
+                ElseIf lToLoad And dstr.Length > 70 Then
+                    Try
+                        Dim int1 As Int32
+                        ' Val reads the leading number and gives 0 for blank or non-numeric text.
+                        int1 = Val(dstr.Substring(46, 9))
+                        iCountLogins += int1
+                    Catch ex As Exception
+
+                    End Try
+                End If
+
+            Next
+
+        Catch ex As Exception
+            Return 0
+        End Try
+
+    End Function
+
+    ''' <summary>
+    ''' Sums the first 6 characters of lines longer than 20 that contain "USER=", between
+    ''' "D2,CTL-PARMS-RFU," and "S=D-TASK". Returns 0 if the end marker never appears.
+    ''' </summary>
+    Private Function GetTotalJobs() As Int32
+        Try
+            Dim dstr As String
+            Dim lToLoad As Boolean = False
+            Dim iCountLogins As Int32 = 0
+            For Each dr As DataRow In _ds.Tables("Data").Rows
+                dstr = dr("Desc").ToString
+                If dstr.Contains("D2,CTL-PARMS-RFU,") Then
+                    lToLoad = True
+
+                ElseIf dstr.Contains("S=D-TASK") Then
+                    lToLoad = False
+                    Return iCountLogins
+                ElseIf lToLoad And dstr.Contains("USER=") And dstr.Length > 20 Then
+                    Try
+                        Dim int1 As Int32
+                        int1 = Val(dstr.Substring(0, 6))
+                        iCountLogins += int1
+                    Catch ex As Exception
+
+                    End Try
+                End If
+
+            Next
+
+        Catch ex As Exception
+            Return 0
+        End Try
+
+    End Function
+
+    ''' <summary>
+    ''' Between "S1,RUN-COUNT,DES;D1,MOD-ID" and "S=D-USER", adds the last space-separated token of
+    ''' each line longer than 11. Returns 0 without the end marker.
+    ''' </summary>
+    Private Function GetTotalModules() As Int32
+        Try
+            Dim dstr As String
+            Dim lToLoad As Boolean = False
+            Dim iCountLogins As Int32 = 0
+            For Each dr As DataRow In _ds.Tables("Data").Rows
+                dstr = (dr("Desc").ToString).TrimEnd()
+                If dstr.Contains("S1,RUN-COUNT,DES;D1,MOD-ID") Then
+                    lToLoad = True
+                ElseIf dstr.Contains("S=D-USER") Then
+                    lToLoad = False
+                    Return iCountLogins
+                ElseIf lToLoad And dstr.Length > 11 Then
+                    Try
+                        ' Looks back from the end for the last space at index 9 or later. In "MODA
+                        ' 12  345" that space is at index 9, so 345 is added. A line whose last
+                        ' space comes earlier adds nothing.
+                        For i As Int32 = dstr.TrimEnd().Length To 10 Step -1
+                            If dstr.Substring(i - 1, 1) = " " And i < dstr.Length Then
+                                Dim int1 As Int32
+                                int1 = Val(dstr.Substring(i, dstr.Length - i))
+                                iCountLogins += int1
+                                Exit For
+                            End If
+                        Next
+
+                    Catch ex As Exception
+
+                    End Try
+                End If
+
+            Next
+
+        Catch ex As Exception
+            Return 0
+        End Try
+
+    End Function
+
+End Class
