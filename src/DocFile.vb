@@ -309,7 +309,7 @@ Public Class DocFile
         MsgBox("ClearOldLogInfo Logfile rows>" & _ds.Tables("Data").Rows.Count)
         For count = _ds.Tables("Data").Rows.Count - 1 To 0 Step -1
             Try
-                If (_ds.Tables("Data").Rows(count)("Server").ToString = cusserver Or cusserver = "*NONE*") And (_ds.Tables("Data").Rows(count)("Port").ToString = cusport Or cusport = "*NONE*") Then
+                If (_ds.Tables("Data").Rows(count)("CID").ToString = cusserver Or cusserver = "*NONE*") And (_ds.Tables("Data").Rows(count)("Port").ToString = cusport Or cusport = "*NONE*") Then
                     Try
                         _ds.Tables("Data").Rows(count).Delete()
                         deletecnt = deletecnt + 1

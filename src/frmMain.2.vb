@@ -35,7 +35,7 @@ Partial Public Class frmMain
     End Sub
     Private Sub Main()
 
-        CoreRoutines.SetupFormCaption(Me, ApplicationFriendlyName, UserDiName & " - " & UserDiName, "TELTANOR/OASIS")
+        CoreRoutines.SetupFormCaption(Me, ApplicationFriendlyName, UserDiNo & " - " & UserDiName, "TELTANOR/OASIS")
         txtDataCutoff.Text = _DataCutoffDate
 
     End Sub

@@ -526,6 +526,7 @@ Module modMain
     End Function
 
 
+    <System.Runtime.CompilerServices.Extension()>
     Friend Sub StatusBarSetMSG(ByRef sbr As System.Windows.Forms.ToolStripStatusLabel, ByVal msgin As String)
 
         Try
