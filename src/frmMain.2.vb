@@ -67,7 +67,7 @@ Partial Public Class frmMain
             Case "Get Selected Customer", "Get One"
 
                 cmdGetData()
-            Case "Get All Customers", "Get All Customers"
+            Case "Get All Customers", "Get All"
 
                 cmdGetData(True)
             Case "Update [F9]", "Update"
@@ -81,7 +81,7 @@ Partial Public Class frmMain
                 cmdImport()
             Case "About"
                 ShowAbout()
-            Case "Grid Output [Shift+F11]"
+            Case "Grid Output [Shift+F11]", "Grid Output"
                 ' OutputGrid writes to FileSaveLocation, so the location is set on every call
                 ' before output.
                 qgCustomer.FileSaveLocation = TELTANORPathDataQCCUser & "\temp\"
@@ -106,6 +106,8 @@ Partial Public Class frmMain
                     _ResultFile.SetupFile(TELTANORPathDataRoot & "\GalveFenData\GalveFen_2Result.xml")
                     _ResultFile.ClearOldLogInfo(qgCustomer.Rows(qgCustomer.CurrentRow.Index).Cells(qgCustomer.Columns("CustomerName").Index).Value.ToString, qgCustomer.Rows(qgCustomer.CurrentRow.Index).Cells(qgCustomer.Columns("Port").Index).Value.ToString)
                     _ResultFile.WriteFile()
+                    ' SetupFile made a new table, so the grid is rebound to show the cleared row.
+                    qgCustomer.DataSource = _CustomerFile.Data
                 End If
         End Select
         CommandBusy = False
@@ -278,6 +280,10 @@ Partial Public Class frmMain
         End While
         ' The grid is rebound so the imported rows appear.
         qgCustomer.DataSource = _CustomerFile.Data
+    End Sub
+
+    Private Sub tmrStatus_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrStatus.Tick
+        UpdateDateTimeInfo()
     End Sub
 
     Private Sub UpdateDateTimeInfo()

@@ -218,6 +218,10 @@ Partial Public Class frmMain
 
     End Sub
 
+    Private Sub mnuShowStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShowStatus.Click
+        TELTANORGlobal.ShowStatus()
+    End Sub
+
     ''' <summary>
     ''' The flag is read only by SaveSettings when the form closes.
     ''' </summary>
