@@ -40,4 +40,84 @@ Public Class HostTests
         Assert.Equal(New List(Of String) From {"cd:other.pdf", "ab:new.pdf"}, docs)
         Assert.Contains("Lines:1", Eval(Function() Form.txtLines.Text))
     End Sub
+
+    <Fact>
+    Public Sub GetAllFromTheMenuAsksEachSelectedCustomerInTurn()
+        Dim ports() As Integer = {FreePort(), FreePort(), FreePort()}
+        ResetData("127.0.0.1", ports(0).ToString, True, "127.0.0.1", ports(1).ToString, True, "127.0.0.1", ports(2).ToString, False)
+        WithHost(ports(0), Report, {HelpLine("ab", "a.pdf", 1)},
+                 Sub() WithHost(ports(1), Report, {HelpLine("cd", "c.pdf", 1)},
+                                Sub() WithHost(ports(2), Report, {HelpLine("ef", "e.pdf", 1)}, AddressOf GetAllAndWait)))
+        Assert.Equal({True, True}, {CBool(Row(0)("Success")), CBool(Row(1)("Success"))})
+        Assert.True(IsDBNull(Row(2)("Success")))
+        Dim ports2 = Results(Path.Combine(DataDir, "GalveFen_2Result.xml")).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("Port"))).ToList
+        Assert.Equal(New List(Of Integer) From {ports(0), ports(1)}, ports2)
+    End Sub
+
+    <Fact>
+    Public Sub HostsThatRefuseRejectOrStaySilentFailAndTheListGoesOn()
+        Dim ports() As Integer = {FreePort(), FreePort(), FreePort(), FreePort()}
+        ResetData("127.0.0.1", ports(0).ToString, True, "127.0.0.1", ports(1).ToString, True,
+                  "127.0.0.1", ports(2).ToString, True, "127.0.0.1", ports(3).ToString, True)
+        Dim rejecting = SilentHost(ports(1), "{{[[Session Not Validated]]}}")
+        Dim silent = SilentHost(ports(2), "")
+        Run(Sub() Form.ClientSocket1.TimeOutInterval = 1000)
+        Try
+            WithHost(ports(3), Report, {}, AddressOf GetAllAndWait)
+        Finally
+            Run(Sub() Form.ClientSocket1.TimeOutInterval = 90000)
+            rejecting.Stop()
+            silent.Stop()
+        End Try
+        Assert.Equal({False, False, False, True}, Enumerable.Range(0, 4).Select(Function(i) CBool(Row(i)("Success"))).ToArray)
+        Dim events As String = Eval(Function() Form.txtEvent.Text)
+        Assert.Contains("Wrong Server version", events)
+        Assert.Contains("ClientSocket1_TimeoutWhileProcessing", events)
+    End Sub
+
+    <Fact>
+    Public Sub DataFileCountsOnlyWithinClosedSections()
+        Dim data As New GalveFen.DataFile
+        data.SetupFile(Path.Combine(DataRoot, "rules"))
+        For Each line As String In {"D1,LAST-LOGIN-TIME,", "USER01".PadRight(46) & "12".PadLeft(9) & Space(30),
+                                    "D2,CTL-PARMS-RFU,", "000004 no user here", "000003 JOBQ USER=ANN", "S=D-TASK",
+                                    "S1,RUN-COUNT,DES;D1,MOD-ID", "GLD001 12 7", "GLD002    Posting   20", "S=D-USER"}
+            data.AddRow(line.PadRight(256))
+        Next
+        Dim results As New GalveFen.ResultFile
+        results.SetupFile(Path.Combine(DataRoot, "rules_result.xml"))
+        data.WriteResults(results, "rules", "1")
+        Dim snapshot As DataRow = results.Data.Rows(0)
+        Assert.Equal({0, 3, 20}, {snapshot("TotalLogins"), snapshot("TotalJobs"), snapshot("TotalModules")})
+    End Sub
+
+    <Fact>
+    Public Sub DocFileReadsEachKindOfHelpLine()
+        Dim doc As New GalveFen.DocFile
+        Dim prompts = Run(Sub()
+                              doc.SetupFile(Path.Combine(DataRoot, "kinds"))
+                              For Each line As String In {
+                                  "ShowPDF Name:a.pdf User:ANN CID:AB When:20261201 101112",
+                                  "ShowPDF Name:b.pdf NamedDest:Ch2 User:BOB CID:ab When:20261202 101112",
+                                  "showurl URL:http://x/y User:CAT CID:cd When:20261203 101112",
+                                  "Downloaded Name:c.pdf User:DAN CID:cd When:20261204 101112",
+                                  "NOAdobeReader Name:d.pdf User:EVE CID:cd When:20261205 101112",
+                                  "badurl Name:http://bad User:FAY CID:cd When:20261206 101112",
+                                  "filereaderror Name:e.pdf User:GUS CID:cd When:20261207 101112",
+                                  "HELPDISABLED Name:f.pdf User:HAL CID:cd When:20261208 101112",
+                                  "SHOWVIDEO VideoID:v1 Short Desc:intro User:IVY CID:cd When:20261209 101112",
+                                  "CID:ab User:JO When:20261210 101112 ShowPDF Name:g.pdf",
+                                  "ShowPDF User:KIM CID:ab When:20261210 101112",
+                                  "mystery Name:h User:LEO CID:ab When:20261211 101112"}
+                                  doc.AddRow(line, "29624")
+                              Next
+                          End Sub, "OK")
+        Assert.Equal(New List(Of String) From {"unknown process:mystery Name:h User:LEO CID:ab When:20261211 101112"}, prompts)
+        Dim rows = doc.Data.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r("Process"), r("Name"), r("Named_Dest"), r("User"), r("CID"),
+                                                                                   Format(r("DateTimeOfInfo"), "yyyyMMdd HHmmss"))).ToList
+        Assert.Equal(New List(Of String) From {
+            "showpdf|a.pdf||ANN|ab|20261201 101112", "showpdf_nd|b.pdf|Ch2|BOB|ab|20261202 101112", "showurl|http://x/y||CAT|cd|20261203 101112",
+            "download_doc|c.pdf||DAN|cd|20261204 101112", "noadobe|d.pdf||EVE|cd|20261205 101112", "badurl|http://bad||FAY|cd|20261206 101112",
+            "filereaderror|e.pdf||GUS|cd|20261207 101112", "helpdisabled|f.pdf||HAL|cd|20261208 101112", "showvideo|v1||IVY|cd|20261209 101112"}, rows)
+    End Sub
 End Class

@@ -51,6 +51,8 @@ Public Module Ui
         File.WriteAllLines(Path.Combine(DataRoot, "QSSXDS_tester.settings"), {
             "GENERAL" & vbTab & "FRMMAIN-HEIGHT" & vbTab & "700" & vbTab & "h", "GENERAL" & vbTab & "FRMMAIN-WIDTH" & vbTab & "900" & vbTab & "w",
             "GENERAL" & vbTab & "FRMMAIN-TOP" & vbTab & "40" & vbTab & "t", "GENERAL" & vbTab & "FRMMAIN-LEFT" & vbTab & "30" & vbTab & "l"})
+        GalveFen.My.Settings.DataCutoffDate = ""
+        GalveFen.My.Settings.Save()
         Dim ready As New ManualResetEventSlim
         Dim ui As New Thread(
             Sub()
@@ -77,6 +79,8 @@ Public Module Ui
                 _Timer.Start()
                 GalveFen.EntryPoint.main({"/DATAROOT=" & DataRoot, "USER=tester", "DI=3", "DINAME=North", "YEAR=26", "SITE=007"})
             End Sub)
+        ' Mono's finalizers of undisposed double buffers fail once the display is gone: dispose the window first.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Form.Invoke(Sub() Form.Dispose())
         ui.SetApartmentState(ApartmentState.STA)
         ui.IsBackground = True
         ui.Start()
@@ -105,6 +109,24 @@ Public Module Ui
                            Invoke(button.Owner, {New ToolStripItemClickedEventArgs(button)}), answers)
     End Function
 
+    ''' <summary>The prompts of the boxes opened since the last Run, answered or not.</summary>
+    Public Function PromptsSeen() As List(Of String)
+        Return Eval(Function() New List(Of String)(_Prompts))
+    End Function
+
+    ''' <summary>Runs a step that closes the main window: the program's closing work runs, then the close is
+    ''' cancelled (FormClosed would End the test process) and the window shown again.</summary>
+    Public Function CloseWithoutEnd(ByVal action As Action, ByVal ParamArray answers() As String) As List(Of String)
+        Dim cancel As FormClosingEventHandler = Sub(sender, e) e.Cancel = True
+        Return Run(Sub()
+                       AddHandler Form.FormClosing, cancel
+                       action()
+                       RemoveHandler Form.FormClosing, cancel
+                       Form.Visible = True
+                       Form.tmrStatus.Enabled = True
+                   End Sub, answers)
+    End Function
+
     Public Function Eval(Of T)(ByVal f As Func(Of T)) As T
         Start()
         Return CType(Form.Invoke(f), T)
@@ -119,7 +141,7 @@ Public Module Ui
         Loop
     End Sub
 
-    ''' <summary>Presses the answer's button in an open message box, opens the answer's path in a file dialog, closes other dialogs.</summary>
+    ''' <summary>Presses the answer's button in an open message box, opens the answer's path (or Cancel) in a file dialog, closes other dialogs.</summary>
     Private Sub AnswerOpenBox()
         For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray
             If Not box.Modal Then Continue For
@@ -133,8 +155,12 @@ Public Module Ui
                     pressed.PerformClick()
                 Case "DialogForm"
                     _Prompts.Add(box.Text)
-                    AllControls(box).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = answer
-                    buttons.First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                    If answer Is Nothing OrElse answer = "Cancel" Then
+                        buttons.First(Function(b) b.Text.Replace("&", "") = "Cancel").PerformClick()
+                    Else
+                        AllControls(box).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = answer
+                        buttons.First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                    End If
                 Case Else
                     _Prompts.Add(box.Text & ": " & String.Join(" ", AllControls(box).Select(Function(c) c.Text)))
                     box.Close()
