@@ -18,6 +18,7 @@ Namespace TELTANORSystem.GUI.GlobalDialogs
                 frm.Controls.Add(lbl)
                 frm.Controls.Add(ok)
                 frm.AcceptButton = ok
+                frm.CancelButton = ok
                 frm.ShowDialog()
             End Using
         End Sub

@@ -36,12 +36,12 @@ Namespace TELTANORSystem.TELTANORNetBase
     End Class
 
     Public NotInheritable Class TELTANORFormPrinter
-        ''' <summary>The printer stand-in: the form's image is saved under the data root's Printouts folder.</summary>
+        ''' <summary>The printer stand-in: the form's image on the screen is saved under the data root's Printouts folder.</summary>
         Public Shared Sub PrintForm(ByVal frm As Form, ByVal pFitToPage As Boolean, ByVal pLandscape As Boolean)
             Dim folder As String = Path.Combine(TELTANORGlobal.TELTANORPathDataRoot, "Printouts")
             Directory.CreateDirectory(folder)
-            Using bmp As New Bitmap(frm.Width, frm.Height)
-                frm.DrawToBitmap(bmp, New Rectangle(0, 0, frm.Width, frm.Height))
+            Using bmp As New Bitmap(frm.Width, frm.Height), g As Graphics = Graphics.FromImage(bmp)
+                g.CopyFromScreen(frm.Location, Point.Empty, frm.Size)
                 bmp.Save(Path.Combine(folder, frm.Name & "_" & Format(Now, "yyyyMMdd_HHmmssfff") & ".png"), Imaging.ImageFormat.Png)
             End Using
         End Sub

@@ -69,7 +69,7 @@ Namespace TELTANORSystem.TELTANORNetBase
 
         ''' <summary>Shows the status lines that AddStatus collected.</summary>
         Public Shared Sub ShowStatus()
-            Using frm As New Form, txt As New TextBox
+            Using frm As New Form, txt As New TextBox, ok As New Button
                 frm.Text = ApplicationFriendlyName & " - Status"
                 frm.Size = New Size(640, 400)
                 txt.Multiline = True
@@ -77,7 +77,12 @@ Namespace TELTANORSystem.TELTANORNetBase
                 txt.ScrollBars = ScrollBars.Both
                 txt.Dock = DockStyle.Fill
                 txt.Text = String.Join(vbCrLf, _Status)
+                ok.Text = "OK"
+                ok.Dock = DockStyle.Bottom
+                ok.DialogResult = DialogResult.OK
                 frm.Controls.Add(txt)
+                frm.Controls.Add(ok)
+                frm.CancelButton = ok
                 frm.ShowDialog()
             End Using
         End Sub
