@@ -4,22 +4,9 @@ Namespace TELTANORSystem.GUI.GlobalDialogs
     Public NotInheritable Class TELTANORAbout
         Public Shared Sub LaunchAbout()
             Dim appName As String = TELTANORNetBase.TELTANORGlobal.ApplicationFriendlyName
-            Using frm As New Form, lbl As New Label, ok As New Button
-                frm.Text = "About " & appName
-                frm.Size = New Size(360, 160)
-                frm.FormBorderStyle = FormBorderStyle.FixedDialog
-                frm.StartPosition = FormStartPosition.CenterParent
-                lbl.Dock = DockStyle.Fill
-                lbl.TextAlign = ContentAlignment.MiddleCenter
-                lbl.Text = appName & vbCrLf & "Version " & Application.ProductVersion
-                ok.Text = "OK"
-                ok.Dock = DockStyle.Bottom
-                ok.DialogResult = DialogResult.OK
-                frm.Controls.Add(lbl)
-                frm.Controls.Add(ok)
-                frm.AcceptButton = ok
-                frm.CancelButton = ok
-                frm.ShowDialog()
+            Using lbl As New Label With {.TextAlign = ContentAlignment.MiddleCenter,
+                                         .Text = appName & vbCrLf & "Version " & Application.ProductVersion}
+                TELTANORNetBase.TELTANORGlobal.ShowBox("About " & appName, New Size(360, 160), lbl)
             End Using
         End Sub
     End Class

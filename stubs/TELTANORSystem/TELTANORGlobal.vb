@@ -69,19 +69,20 @@ Namespace TELTANORSystem.TELTANORNetBase
 
         ''' <summary>Shows the status lines that AddStatus collected.</summary>
         Public Shared Sub ShowStatus()
-            Using frm As New Form, txt As New TextBox, ok As New Button
-                frm.Text = ApplicationFriendlyName & " - Status"
-                frm.Size = New Size(640, 400)
-                txt.Multiline = True
-                txt.ReadOnly = True
-                txt.ScrollBars = ScrollBars.Both
-                txt.Dock = DockStyle.Fill
-                txt.Text = String.Join(vbCrLf, _Status)
-                ok.Text = "OK"
-                ok.Dock = DockStyle.Bottom
-                ok.DialogResult = DialogResult.OK
-                frm.Controls.Add(txt)
+            Using txt As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both,
+                                           .Text = String.Join(vbCrLf, _Status)}
+                ShowBox(ApplicationFriendlyName & " - Status", New Size(640, 400), txt)
+            End Using
+        End Sub
+
+        ''' <summary>A modal box holding the content above an OK button (OK or Escape closes it).</summary>
+        Friend Shared Sub ShowBox(ByVal pTitle As String, ByVal pSize As Size, ByVal pContent As Control)
+            Using frm As New Form With {.Text = pTitle, .Size = pSize, .StartPosition = FormStartPosition.CenterParent},
+                  ok As New Button With {.Text = "OK", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.OK}
+                pContent.Dock = DockStyle.Fill
+                frm.Controls.Add(pContent)
                 frm.Controls.Add(ok)
+                frm.AcceptButton = ok
                 frm.CancelButton = ok
                 frm.ShowDialog()
             End Using
