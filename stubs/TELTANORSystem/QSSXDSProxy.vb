@@ -8,7 +8,7 @@ Namespace TELTANORSystem.TELTANORNetBase
             Public Key As String
             Public Value As String
             Public Description As String
-            Public Delete As Boolean
+            Friend Delete As Boolean
         End Structure
 
         Friend Shared ReadOnly Entries As New List(Of SettingsEntryNET)

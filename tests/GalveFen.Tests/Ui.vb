@@ -80,7 +80,10 @@ Public Module Ui
                 GalveFen.EntryPoint.main({"/DATAROOT=" & DataRoot, "USER=tester", "DI=3", "DINAME=North", "YEAR=26", "SITE=007"})
             End Sub)
         ' Mono's finalizers of undisposed double buffers fail once the display is gone: dispose the window first.
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Form.Invoke(Sub() Form.Dispose())
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                            Form.Invoke(Sub() Form.Dispose())
+                                                            Directory.Delete(DataRoot, True)
+                                                        End Sub
         ui.SetApartmentState(ApartmentState.STA)
         ui.IsBackground = True
         ui.Start()
