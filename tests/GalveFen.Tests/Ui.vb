@@ -201,7 +201,7 @@ Public Module Ui
 
     ''' <summary>A help-log file as DocFile writes it, holding the rows that AddRow makes of these lines.</summary>
     Public Function HelpLogXml(ByVal port As String, ByVal ParamArray lines() As String) As String
-        Dim path As String = IO.Path.GetTempFileName
+        Dim path As String = IO.Path.Combine(DataRoot, "helplog" & Guid.NewGuid.ToString("N"))
         Dim doc As New GalveFen.DocFile
         doc.SetupFile(path)
         For Each line As String In lines
