@@ -61,56 +61,60 @@ Partial Public Class frmMain
         If CommandBusy = True Then Exit Sub
         CommandBusy = True
 
-        ' Captions are trimmed before matching, so leading or trailing spaces in item text still
-        ' match.
-        Select Case strCommand.Trim
-            Case "Get Selected Customer", "Get One"
+        ' Finally frees the command even when it throws, so later clicks are not all dropped.
+        Try
+            ' Captions are trimmed before matching, so leading or trailing spaces in item text still
+            ' match.
+            Select Case strCommand.Trim
+                Case "Get Selected Customer", "Get One"
 
-                cmdGetData()
-            Case "Get All Customers", "Get All"
+                    cmdGetData()
+                Case "Get All Customers", "Get All"
 
-                cmdGetData(True)
-            Case "Update [F9]", "Update"
+                    cmdGetData(True)
+                Case "Update [F9]", "Update"
 
-                cmdUpdate()
-            Case "Print Screen", "Print Screen [F11]"
+                    cmdUpdate()
+                Case "Print Screen", "Print Screen [F11]"
 
-                cmdPrintScreen()
+                    cmdPrintScreen()
 
-            Case "Import Host Data", "Import Host Data"
-                cmdImport()
-            Case "About"
-                ShowAbout()
-            Case "Grid Output [Shift+F11]", "Grid Output"
-                ' OutputGrid writes to FileSaveLocation, so the location is set on every call
-                ' before output.
-                qgCustomer.FileSaveLocation = TELTANORPathDataQCCUser & "\temp\"
-                qgCustomer.OutputGrid()
-            Case "Clear Selection [Ctrl+F1]"
-                txtEvent.Text = ""
-                txtSite.Text = ""
-                txtLines.Text = ""
-                ' The chart is redrawn straight away so it matches the cleared selection fields.
-                ShowGraph()
-            Case "Clear Selected Customer Logs"
-                ' Both files are cleared for the grid's current row, so a current row must exist
-                ' when this runs.
-                If MsgBox("Clear selected Customer logs", MsgBoxStyle.YesNo, "Confirm Clear logs") = vbYes Then
-                    _CustomerFile.SetupFile(TELTANORPathDataRoot & "\GalveFenData\GalveFen_1Customer.xml")
-                    ' The customer file is cleared by Server and Port, while the result file below
-                    ' is cleared by CustomerName and Port.
-                    _CustomerFile.ClearOldLogInfo(qgCustomer.Rows(qgCustomer.CurrentRow.Index).Cells(qgCustomer.Columns("Server").Index).Value.ToString, qgCustomer.Rows(qgCustomer.CurrentRow.Index).Cells(qgCustomer.Columns("Port").Index).Value.ToString)
-                    _CustomerFile.WriteFile()
-                    ' Each file is loaded from disk, cleared and written back before the next one
-                    ' is touched.
-                    _ResultFile.SetupFile(TELTANORPathDataRoot & "\GalveFenData\GalveFen_2Result.xml")
-                    _ResultFile.ClearOldLogInfo(qgCustomer.Rows(qgCustomer.CurrentRow.Index).Cells(qgCustomer.Columns("CustomerName").Index).Value.ToString, qgCustomer.Rows(qgCustomer.CurrentRow.Index).Cells(qgCustomer.Columns("Port").Index).Value.ToString)
-                    _ResultFile.WriteFile()
-                    ' SetupFile made a new table, so the grid is rebound to show the cleared row.
-                    qgCustomer.DataSource = _CustomerFile.Data
-                End If
-        End Select
-        CommandBusy = False
+                Case "Import Host Data", "Import Host Data"
+                    cmdImport()
+                Case "About"
+                    ShowAbout()
+                Case "Grid Output [Shift+F11]", "Grid Output"
+                    ' OutputGrid writes to FileSaveLocation, so the location is set on every call
+                    ' before output.
+                    qgCustomer.FileSaveLocation = TELTANORPathDataQCCUser & "\temp\"
+                    qgCustomer.OutputGrid()
+                Case "Clear Selection [Ctrl+F1]"
+                    txtEvent.Text = ""
+                    txtSite.Text = ""
+                    txtLines.Text = ""
+                    ' The chart is redrawn straight away so it matches the cleared selection fields.
+                    ShowGraph()
+                Case "Clear Selected Customer Logs"
+                    ' Both files are cleared for the grid's current row, so a current row must exist
+                    ' when this runs.
+                    If MsgBox("Clear selected Customer logs", MsgBoxStyle.YesNo, "Confirm Clear logs") = vbYes Then
+                        _CustomerFile.SetupFile(TELTANORPathDataRoot & "\GalveFenData\GalveFen_1Customer.xml")
+                        ' The customer file is cleared by Server and Port, while the result file below
+                        ' is cleared by CustomerName and Port.
+                        _CustomerFile.ClearOldLogInfo(qgCustomer.Rows(qgCustomer.CurrentRow.Index).Cells(qgCustomer.Columns("Server").Index).Value.ToString, qgCustomer.Rows(qgCustomer.CurrentRow.Index).Cells(qgCustomer.Columns("Port").Index).Value.ToString)
+                        _CustomerFile.WriteFile()
+                        ' Each file is loaded from disk, cleared and written back before the next one
+                        ' is touched.
+                        _ResultFile.SetupFile(TELTANORPathDataRoot & "\GalveFenData\GalveFen_2Result.xml")
+                        _ResultFile.ClearOldLogInfo(qgCustomer.Rows(qgCustomer.CurrentRow.Index).Cells(qgCustomer.Columns("CustomerName").Index).Value.ToString, qgCustomer.Rows(qgCustomer.CurrentRow.Index).Cells(qgCustomer.Columns("Port").Index).Value.ToString)
+                        _ResultFile.WriteFile()
+                        ' SetupFile made a new table, so the grid is rebound to show the cleared row.
+                        qgCustomer.DataSource = _CustomerFile.Data
+                    End If
+            End Select
+        Finally
+            CommandBusy = False
+        End Try
     End Sub
 
     Private Sub cmdGetData(Optional ByVal All As Boolean = False)

@@ -37,6 +37,11 @@ Public Class WindowTests
         Assert.Equal({"9", "0"}, {customers.Rows(0)("LastLogin"), customers.Rows(1)("LastLogin")})
         Assert.Equal({"keep"}, Results(Path.Combine(DataDir, "GalveFen_2Result.xml")).Rows.Cast(Of DataRow).Select(Function(r) r("Server").ToString).ToArray)
         Assert.Equal(0, Eval(Function() CInt(Form.qgCustomer.Rows(1).Cells("LoginsPerDay").Value)))
+        ResetData()
+        Assert.ThrowsAny(Of Exception)(Sub() Click(Form.tsbClearCustomer, "Yes"))
+        Run(Sub() Form.txtEvent.Text = "event")
+        Click(Form.tsbClear)
+        Assert.Equal("", Eval(Function() Form.txtEvent.Text))
     End Sub
 
     <Fact>
