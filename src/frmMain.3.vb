@@ -410,9 +410,10 @@ Partial Public Class frmMain
                     _HaveHeader = True
                     ' The first and last 4 characters of the header reply become the framing
                     ' sentinels for every later send and end check. The reply must be at least
-                    ' 4 characters long.
-                    ClientSocket1.SentinelBegin = strData.Substring(0, 4)
-                    ClientSocket1.SentinelEnd = strData.Substring(strData.Length - 4, 4)
+                    ' 4 characters long. They come from this reply alone, since strData may still
+                    ' hold part of a reply from a customer that failed mid-way.
+                    ClientSocket1.SentinelBegin = receiveData.Substring(0, 4)
+                    ClientSocket1.SentinelEnd = receiveData.Substring(receiveData.Length - 4, 4)
                     Me.BeginInvoke(New UpdateUIHandler(AddressOf ShowEvent), New Object() {" Have Header:", strData.Length.ToString})
                     ' Request for status data, wrapped in the sentinels taken from the header.
                     ClientSocket1.Send(ClientSocket1.SentinelBegin & "QSYS MENUMAIN GENERAL         81" & Space(74) & "q".ToLower & "0010000000000256" & ClientSocket1.SentinelEnd)

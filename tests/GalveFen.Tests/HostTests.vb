@@ -56,20 +56,22 @@ Public Class HostTests
 
     <Fact>
     Public Sub HostsThatRefuseRejectOrStaySilentFailAndTheListGoesOn()
-        Dim ports() As Integer = {FreePort(), FreePort(), FreePort(), FreePort()}
+        Dim ports() As Integer = {FreePort(), FreePort(), FreePort(), FreePort(), FreePort()}
         ResetData("127.0.0.1", ports(0).ToString, True, "127.0.0.1", ports(1).ToString, True,
-                  "127.0.0.1", ports(2).ToString, True, "127.0.0.1", ports(3).ToString, True)
+                  "127.0.0.1", ports(2).ToString, True, "127.0.0.1", ports(3).ToString, True, "127.0.0.1", ports(4).ToString, True)
         Dim rejecting = SilentHost(ports(1), "{{[[Session Not Validated]]}}")
         Dim silent = SilentHost(ports(2), "")
+        Dim halfway = SilentHost(ports(3), "{{[[hello]]}}", "part of a reply")
         Run(Sub() Form.ClientSocket1.TimeOutInterval = 1000)
         Try
-            WithHost(ports(3), Report, {}, AddressOf GetAllAndWait)
+            WithHost(ports(4), Report, {}, AddressOf GetAllAndWait)
         Finally
             Run(Sub() Form.ClientSocket1.TimeOutInterval = 90000)
             rejecting.Stop()
             silent.Stop()
+            halfway.Stop()
         End Try
-        Assert.Equal({False, False, False, True}, Enumerable.Range(0, 4).Select(Function(i) CBool(Row(i)("Success"))).ToArray)
+        Assert.Equal({False, False, False, False, True}, Enumerable.Range(0, 5).Select(Function(i) CBool(Row(i)("Success"))).ToArray)
         Dim events As String = Eval(Function() Form.txtEvent.Text)
         Assert.Contains("Wrong Server version", events)
         Assert.Contains("ClientSocket1_TimeoutWhileProcessing", events)

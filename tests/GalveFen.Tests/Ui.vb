@@ -258,18 +258,22 @@ Public Module Ui
         End Try
     End Sub
 
-    ''' <summary>A host that sends this header (or nothing) to each connection and then stays silent.</summary>
-    Public Function SilentHost(ByVal port As Integer, ByVal header As String) As TcpListener
+    ''' <summary>A host that sends the first reply (a header, or nothing) to each connection, each later reply
+    ''' once a request has come in, and then stays silent.</summary>
+    Public Function SilentHost(ByVal port As Integer, ByVal ParamArray replies() As String) As TcpListener
         Dim listener As New TcpListener(IPAddress.Loopback, port)
         listener.Start()
         Dim accept As New Thread(Sub()
                                      Try
                                          Do
                                              Dim client As TcpClient = listener.AcceptTcpClient
-                                             Dim bytes() As Byte = Text.Encoding.ASCII.GetBytes(header)
-                                             client.GetStream.Write(bytes, 0, bytes.Length)
+                                             For i As Integer = 0 To replies.Length - 1
+                                                 If i > 0 Then client.GetStream.Read(New Byte(4095) {}, 0, 4096)
+                                                 Dim bytes() As Byte = Text.Encoding.ASCII.GetBytes(replies(i))
+                                                 client.GetStream.Write(bytes, 0, bytes.Length)
+                                             Next
                                          Loop
-                                     Catch ex As SocketException
+                                     Catch ex As Exception
                                      End Try
                                  End Sub) With {.IsBackground = True}
         accept.Start()
