@@ -113,11 +113,12 @@ Public Class CustomerFile
             Finally
             End Try
 
-            Dim writer As New System.IO.StreamWriter(Me._FileName)
-            Dim oByXml As New System.Xml.Serialization.XmlSerializer(_ds.GetType)
-            oByXml.Serialize(writer, _ds)
-            writer.Close()
+            Using writer As New System.IO.StreamWriter(Me._FileName)
+                Dim oByXml As New System.Xml.Serialization.XmlSerializer(_ds.GetType)
+                oByXml.Serialize(writer, _ds)
+            End Using
         Catch ex As Exception
+            MsgBox("Could not save " & _FileName & ">" & ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -131,9 +132,9 @@ Public Class CustomerFile
             If System.IO.File.Exists(Me._FileName) Then
 
                 Dim oByXml As New System.Xml.Serialization.XmlSerializer(_ds.GetType)
-                Dim oFs As New System.IO.FileStream(Me._FileName, System.IO.FileMode.Open)
-                _ds = CType(oByXml.Deserialize(oFs), DataSet)
-                oFs.Close()
+                Using oFs As New System.IO.FileStream(Me._FileName, System.IO.FileMode.Open)
+                    _ds = CType(oByXml.Deserialize(oFs), DataSet)
+                End Using
 
                 AddNewColumns()
 

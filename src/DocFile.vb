@@ -252,12 +252,12 @@ Public Class DocFile
     Public Sub WriteFile()
         Try
             ' Overwrites the file in place and makes no backup copy.
-            Dim writer As New System.IO.StreamWriter(Me._FileName)
-            Dim oByXml As New System.Xml.Serialization.XmlSerializer(_ds.GetType)
-            oByXml.Serialize(writer, _ds)
-            writer.Close()
+            Using writer As New System.IO.StreamWriter(Me._FileName)
+                Dim oByXml As New System.Xml.Serialization.XmlSerializer(_ds.GetType)
+                oByXml.Serialize(writer, _ds)
+            End Using
         Catch ex As Exception
-
+            MsgBox("Could not save " & _FileName & ">" & ex.Message)
         End Try
     End Sub
     Public Sub ReadFile()
@@ -267,12 +267,15 @@ Public Class DocFile
             ' If the read fails, the previous DataSet stays in place.
             If System.IO.File.Exists(Me._FileName) Then
                 Dim oByXml As New System.Xml.Serialization.XmlSerializer(_ds.GetType)
-                Dim oFs As New System.IO.FileStream(Me._FileName, System.IO.FileMode.Open)
-                _ds = CType(oByXml.Deserialize(oFs), DataSet)
-                oFs.Close()
+                Using oFs As New System.IO.FileStream(Me._FileName, System.IO.FileMode.Open)
+                    _ds = CType(oByXml.Deserialize(oFs), DataSet)
+                End Using
             End If
         Catch ex As Exception
-
+            ' The name is dropped so that WriteFile fails instead of writing the empty table over
+            ' the stored log.
+            MsgBox("Could not read " & _FileName & ">" & ex.Message)
+            _FileName = ""
         End Try
     End Sub
     ''' <summary>

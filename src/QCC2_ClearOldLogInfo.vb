@@ -32,7 +32,7 @@ Public Class ResultFile
         End Try
         _ds.Tables.Add(dt)
         ' A file that loads replaces the DataSet just built. If loading fails, the empty table
-        ' stays.
+        ' stays and is not saved over the file.
         ReadFile()
     End Sub
 
@@ -64,13 +64,13 @@ Public Class ResultFile
 
     Public Sub WriteFile()
         Try
-            ' Overwrites the whole file. Write errors are swallowed.
-            Dim sw As New StreamWriter(_FileName)
-            Dim xmlWrite As New XmlSerializer(_ds.GetType)
-            xmlWrite.Serialize(sw, _ds)
-            sw.Close()
+            ' Overwrites the whole file. Write errors are shown in a box.
+            Using sw As New StreamWriter(_FileName)
+                Dim xmlWrite As New XmlSerializer(_ds.GetType)
+                xmlWrite.Serialize(sw, _ds)
+            End Using
         Catch ex As Exception
-
+            MsgBox("Could not save " & _FileName & ">" & ex.Message)
         End Try
     End Sub
 
@@ -78,14 +78,17 @@ Public Class ResultFile
         Try
             If File.Exists(_FileName) Then
                 Dim xmlRead As New XmlSerializer(_ds.GetType)
-                Dim fs As FileStream = New FileStream(_FileName, FileMode.Open)
-                _ds = xmlRead.Deserialize(fs)
-                fs.Close()
+                Using fs As FileStream = New FileStream(_FileName, FileMode.Open)
+                    _ds = xmlRead.Deserialize(fs)
+                End Using
                 AddNewColumns()
             End If
 
         Catch ex As Exception
-
+            ' The name is dropped so that WriteFile fails instead of writing the empty table over
+            ' the stored snapshots.
+            MsgBox("Could not read " & _FileName & ">" & ex.Message)
+            _FileName = ""
         End Try
     End Sub
 
@@ -300,12 +303,12 @@ Public Class DataFile
 
     Public Sub WriteFile()
         Try
-            Dim sw As New StreamWriter(_FileName)
-            Dim xmlWrite As New XmlSerializer(_ds.GetType)
-            xmlWrite.Serialize(sw, _ds)
-            sw.Close()
+            Using sw As New StreamWriter(_FileName)
+                Dim xmlWrite As New XmlSerializer(_ds.GetType)
+                xmlWrite.Serialize(sw, _ds)
+            End Using
         Catch ex As Exception
-
+            MsgBox("Could not save " & _FileName & ">" & ex.Message)
         End Try
     End Sub
 
@@ -313,9 +316,9 @@ Public Class DataFile
         Try
             If File.Exists(_FileName) Then
                 Dim xmlRead As New XmlSerializer(_ds.GetType)
-                Dim fs As FileStream = New FileStream(_FileName, FileMode.Open)
-                _ds = xmlRead.Deserialize(fs)
-                fs.Close()
+                Using fs As FileStream = New FileStream(_FileName, FileMode.Open)
+                    _ds = xmlRead.Deserialize(fs)
+                End Using
             End If
         Catch ex As Exception
 

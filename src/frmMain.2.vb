@@ -260,28 +260,29 @@ Partial Public Class frmMain
             Exit Sub
         End If
         ' Open the file to read from.  
-        Dim sr As StreamReader = File.OpenText(OpenFileDialog1.FileName)
-        Dim linefrommap As String
-        linefrommap = sr.ReadLine()
-        While (Not linefrommap Is Nothing)
-            If linefrommap IsNot Nothing Then
-                Dim arrString() As String
-                ' Only tab-separated lines with at least four fields are imported. Space-separated
-                ' and comment lines fall through.
-                arrString = Split(linefrommap, vbTab)
+        Using sr As StreamReader = File.OpenText(OpenFileDialog1.FileName)
+            Dim linefrommap As String
+            linefrommap = sr.ReadLine()
+            While (Not linefrommap Is Nothing)
+                If linefrommap IsNot Nothing Then
+                    Dim arrString() As String
+                    ' Only tab-separated lines with at least four fields are imported. Space-separated
+                    ' and comment lines fall through.
+                    arrString = Split(linefrommap, vbTab)
 
-                If arrString.GetUpperBound(0) > 2 Then
-                    If arrString(3) IsNot Nothing Then
-                        If arrString(3).Length > 0 Then
-                            _CustomerFile.AddRow(arrString(3), arrString(3), arrString(0), "29624", True)
+                    If arrString.GetUpperBound(0) > 2 Then
+                        If arrString(3) IsNot Nothing Then
+                            If arrString(3).Length > 0 Then
+                                _CustomerFile.AddRow(arrString(3), arrString(3), arrString(0), "29624", True)
+                            End If
                         End If
                     End If
+
+
                 End If
-
-
-            End If
-            linefrommap = sr.ReadLine()
-        End While
+                linefrommap = sr.ReadLine()
+            End While
+        End Using
         ' The grid is rebound so the imported rows appear.
         qgCustomer.DataSource = _CustomerFile.Data
     End Sub

@@ -144,8 +144,8 @@ Partial Public Class frmMain
 
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' The form is hidden first and errors are swallowed, so closing is never blocked by a
-        ' failed save.
+        ' The form is hidden first and errors are shown, not thrown, so closing is never blocked
+        ' by a failed save. The customer file is written even when an earlier step fails.
         Try
 
             'Hide the form
@@ -164,10 +164,10 @@ Partial Public Class frmMain
             ' it.
             qgCustomer.EndEdit()
 
-            EntryPoint._CustomerFile.WriteFile()
-
         Catch ex As Exception
-
+            MsgBox("Error while closing>" & ex.Message)
+        Finally
+            EntryPoint._CustomerFile.WriteFile()
         End Try
 
     End Sub

@@ -45,9 +45,13 @@ Public Class HostTests
     Public Sub GetAllFromTheMenuAsksEachSelectedCustomerInTurn()
         Dim ports() As Integer = {FreePort(), FreePort(), FreePort()}
         ResetData("127.0.0.1", ports(0).ToString, True, "127.0.0.1", ports(1).ToString, True, "127.0.0.1", ports(2).ToString, False)
+        Dim helpLog As String = Path.Combine(DataDir, "GalveFen_0Doc.xml")
+        File.WriteAllText(helpLog, "<not a help log")
         WithHost(ports(0), Report, {HelpLine("ab", "a.pdf", 1)},
                  Sub() WithHost(ports(1), Report, {HelpLine("cd", "c.pdf", 1)},
                                 Sub() WithHost(ports(2), Report, {HelpLine("ef", "e.pdf", 1)}, AddressOf GetAllAndWait)))
+        Assert.Equal("<not a help log", File.ReadAllText(helpLog))
+        Assert.StartsWith("Could not read ", PromptsSeen()(0))
         Assert.Equal({True, True}, {CBool(Row(0)("Success")), CBool(Row(1)("Success"))})
         Assert.True(IsDBNull(Row(2)("Success")))
         Dim ports2 = Results(Path.Combine(DataDir, "GalveFen_2Result.xml")).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("Port"))).ToList

@@ -75,8 +75,13 @@ Public Class WindowTests
 
     <Fact>
     Public Sub ExitSavesSizePositionCutoffAndCustomers()
-        ResetData("pending", "29624", True)
+        ResetData()
+        Dim customerFile As String = Path.Combine(DataDir, "GalveFen_1Customer.xml")
+        File.WriteAllText(customerFile, "<not a customer file")
         Run(Sub()
+                GalveFen.EntryPoint._CustomerFile.SetupFile(customerFile)
+                GalveFen.EntryPoint._CustomerFile.AddRow("pending", "pending", "127.0.0.1")
+                Form.qgCustomer.DataSource = GalveFen.EntryPoint._CustomerFile.Data
                 Form.Bounds = New Drawing.Rectangle(60, 50, 980, 720)
                 GalveFen.EntryPoint._DataCutoffDate = "12/01/2026"
             End Sub)
