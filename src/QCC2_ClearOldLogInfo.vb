@@ -109,7 +109,7 @@ Public Class ResultFile
         ' rewrite that stored snapshot. dr_lastdate is a detached copy made through ItemArray.
         For Each mydr As DataRow In _ds.Tables("Data").Rows
             Try
-                Dim dttest As Date = CDate(String.Format("{0:MM/dd/yyyy}", CDate(mydr("DateTime").ToString())))
+                Dim dttest As Date = CDate(mydr("DateTime")).Date
                 If mydr("Server").ToString = dr("Name").ToString And
                     mydr("Port").ToString = dr("Port").ToString Then
                     If dr_intdate Is Nothing Then dr_intdate = mydr
@@ -138,8 +138,8 @@ Public Class ResultFile
         Next
         ' Commits pending changes, which also removes rows marked deleted.
         _ds.AcceptChanges()
-        ' Any failure from here on is swallowed, leaving dr with whichever fields were already
-        ' set.
+        ' Any failure from here on is shown in a box, leaving dr with whichever fields were
+        ' already set.
         Try
             ' With no snapshot for this server and port, dr is left unchanged.
             If dr_intdate("DateTime") Is DBNull.Value Then Exit Sub 'no counts yet
@@ -187,16 +187,16 @@ Public Class ResultFile
             ' is 2.
             iDayDiff = (CDate(dr_lastdate("DateTime")) - CDate(dr_intdate("DateTime"))).Days + 1
             'If dr_lastdate date is equal to today and the time is less than 0800- subtract one day
-            If CDate(String.Format("{0:MM/dd/yyyy}", CDate(dr_lastdate("DateTime")))) = CDate(String.Format("{0:MM/dd/yyyy}", Now)) And
+            If CDate(dr_lastdate("DateTime")).Date = Now.Date And
                 String.Format("{0:HHmm}", Now) < "0800" Then
                 ' The fixed-width HHmm strings compare in time order, so before 08:00 today's
                 ' snapshot does not count as a full day.
                 iDayDiff -= 1
             End If
-            ' Runs from 0 to iDayDiff inclusive, so iDayDiff + 1 calendar days are checked. Oldest
+            ' iDayDiff already counts both ends, so the loop checks iDayDiff calendar days. Oldest
             ' Monday 10:00 and latest Wednesday 11:00 give Days 2 and iDayDiff 3, and Monday to
-            ' Thursday counts as 4 weekdays.
-            For iLoopDate As Integer = 0 To iDayDiff
+            ' Wednesday counts as 3 weekdays.
+            For iLoopDate As Integer = 0 To iDayDiff - 1
                 Dim loopDay As DayOfWeek = CDate(dr_intdate("DateTime")).AddDays(iLoopDate).DayOfWeek
                 If loopDay <> DayOfWeek.Saturday And loopDay <> DayOfWeek.Sunday Then
                     myindex += 1
@@ -218,7 +218,7 @@ Public Class ResultFile
             If Val(dr("ModulesPerDay").ToString()) > 5000 Or Val(dr("ModulesPerDay").ToString()) < 0 Then MsgBox("ModulesPerDay out of range(max?2000>" & dr("ModulesPerDay").ToString() & " for " & dr("Server").ToString)
             dr.AcceptChanges()
         Catch ex As Exception
-
+            MsgBox("UpdateCustomerCounts error for " & dr("Name").ToString & ">" & ex.Message)
         End Try
 
     End Sub

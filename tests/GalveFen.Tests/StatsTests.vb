@@ -21,7 +21,7 @@ Public Class StatsTests
                 AddSnapshot(GalveFen.EntryPoint._ResultFile, "hostA", #12/9/2026 11:00:00 AM#, 40, 10, 130)
             End Sub)
         Click(Form.tsbUpdate)
-        Assert.Equal("10 40 4 8 2 8", Eval(Function() Figures(CType(Form.qgCustomer.Rows(0).DataBoundItem, DataRowView).Row)))
+        Assert.Equal("10 40 3 10 2 10", Eval(Function() Figures(CType(Form.qgCustomer.Rows(0).DataBoundItem, DataRowView).Row)))
         Assert.Equal("End Update of Stats", Eval(Function() Form.tslStatus.Text))
     End Sub
 
@@ -45,9 +45,9 @@ Public Class StatsTests
                 results.UpdateCustomerCounts(customers.Data.Rows(1), False)
                 results.UpdateCustomerCounts(customers.Data.Rows(2), True)
             End Sub)
-        Assert.Equal("0 30 3 10 1 2", Figures(customers.Data.Rows(0)))
-        Assert.Equal("10 20 3 3 0 0", Figures(customers.Data.Rows(1)))
-        Assert.Equal("30 30 2 0 0 0", Figures(customers.Data.Rows(2)))
+        Assert.Equal("0 30 2 15 2 3", Figures(customers.Data.Rows(0)))
+        Assert.Equal("10 20 2 5 0 0", Figures(customers.Data.Rows(1)))
+        Assert.Equal("30 30 1 0 0 0", Figures(customers.Data.Rows(2)))
     End Sub
 
     <Fact>
