@@ -180,8 +180,7 @@ Partial Public Class frmMain
             'Screen for just successful, graph, selected
             If dr.Item("Success") IsNot System.DBNull.Value And dr.Item("Graph") IsNot System.DBNull.Value Then
 
-                ' This counting pass does not test Success, while the filling pass below does.
-                If CBool(dr.Item("Selected")) And CBool(dr.Item("Graph")) And Val(dr.Item("LoginsPerDay")) > 0.0 Then
+                If CBool(dr.Item("Selected")) And CBool(dr.Item("Graph")) And CBool(dr.Item("Success")) And Val(dr.Item("LoginsPerDay")) > 0.0 Then
                     If Val(dr.Item("LoginsPerDay")) > maxLogin Then maxLogin = CInt(Val(dr.Item("LoginsPerDay")))
                     rowcount += 1
                 End If
@@ -207,8 +206,8 @@ Partial Public Class frmMain
                     AxMSChart1.Row = CShort(rowcount)
                     AxMSChart1.Column = CShort(1)
                     ' Values above txtMax are drawn at txtMax. If txtMax is empty or not numeric,
-                    ' Val returns 0 and every positive value is replaced by that text.
-                    If Val(dr.Item("LoginsPerDay").ToString) > Val(txtMax.Text) Then
+                    ' Val returns 0 and no value is capped.
+                    If Val(txtMax.Text) > 0 And Val(dr.Item("LoginsPerDay").ToString) > Val(txtMax.Text) Then
                         AxMSChart1.Data = txtMax.Text
                     Else
                         AxMSChart1.Data = dr.Item("LoginsPerDay").ToString
@@ -218,7 +217,7 @@ Partial Public Class frmMain
                         ' Modules go in the column after logins, and jobs go after whichever
                         ' column was last filled.
                         AxMSChart1.Column += CShort(1)
-                        If Val(dr.Item("ModulesPerDay")) > Val(txtMax.Text) Then
+                        If Val(txtMax.Text) > 0 And Val(dr.Item("ModulesPerDay")) > Val(txtMax.Text) Then
                             AxMSChart1.Data = txtMax.Text
                         Else
                             AxMSChart1.Data = dr.Item("ModulesPerDay").ToString
@@ -227,7 +226,7 @@ Partial Public Class frmMain
                     End If
                     If cbShowJobs.Checked Then
                         AxMSChart1.Column += CShort(1)
-                        If Val(dr.Item("JobsPerDay")) > Val(txtMax.Text) Then
+                        If Val(txtMax.Text) > 0 And Val(dr.Item("JobsPerDay")) > Val(txtMax.Text) Then
                             AxMSChart1.Data = txtMax.Text
                         Else
                             AxMSChart1.Data = dr.Item("JobsPerDay").ToString

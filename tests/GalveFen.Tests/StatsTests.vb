@@ -52,11 +52,11 @@ Public Class StatsTests
 
     <Fact>
     Public Sub ChartShowsOneGroupPerGraphedCustomerCappedAtMax()
-        ResetData("shown", "1", True, "notGraphed", "2", True, "noLogins", "3", True)
+        ResetData("shown", "1", True, "notGraphed", "2", True, "noLogins", "3", True, "failed", "4", True)
         Dim values = Run(
             Sub()
                 For Each row As DataRow In GalveFen.EntryPoint._CustomerFile.Data.Rows
-                    row("Success") = True : row("Graph") = row("Name").ToString <> "notGraphed"
+                    row("Success") = row("Name").ToString <> "failed" : row("Graph") = row("Name").ToString <> "notGraphed"
                     row("LoginsPerDay") = If(row("Name").ToString = "noLogins", 0, 8) : row("JobsPerDay") = 2 : row("ModulesPerDay") = 150
                 Next
                 Form.TabControl1.SelectedTab = Form.tpResults
