@@ -56,9 +56,9 @@ Partial Public Class frmMain
                                         ' 300-character record gives the 190 characters from index
                                         ' 106 through 295.
                                         mystring = mynames(i).ToString.Substring(106, mynames(i).ToString.Length - 110)
-                                        ' Only payloads longer than 256 characters produce rows. A
-                                        ' payload of 256 characters or fewer adds nothing.
-                                        If mystring.Length > 256 Then
+                                        ' Any payload produces rows, so a record just over the
+                                        ' threshold above is kept too.
+                                        If mystring.Length > 0 Then
                                             ' The payload is stored in 256-character slices, and
                                             ' the last slice is shorter. For example, 600
                                             ' characters become slices at 0, 256 and 512, with
@@ -98,7 +98,7 @@ Partial Public Class frmMain
                                 If mynames(i).ToString.Length > 255 Then
                                     Try
                                         mystring = mynames(i).ToString.Substring(106, mynames(i).ToString.Length - 110)
-                                        If mystring.Length > 256 Then
+                                        If mystring.Length > 0 Then
                                             For j = 0 To mystring.Length - 1 Step 256
                                                 intlenstring = 256
                                                 If j + 256 > mystring.Length Then
@@ -164,7 +164,7 @@ Partial Public Class frmMain
                         If mynames(i).ToString.Length > 255 Then
                             Try
                                 strstring = CType(mynames(i).ToString.Substring(106, mynames(i).ToString.Length - 110), String)
-                                If strstring.Length > 256 Then
+                                If strstring.Length > 0 Then
                                     For j = 0 To strstring.Length - 1 Step 256
                                         intlenstring = 256
                                         If j + 256 > strstring.Length Then

@@ -95,9 +95,10 @@ Module modMain
 
 
     ''' <summary>
-    ''' Pads each input to at least L characters and cuts it into L-character records. Records from
-    ''' all inputs are appended in order, so L=4 and "ABCDEFGH" give "ABCD", "EFGH". An empty A
-    ''' returns Nothing. On any error a message box is shown and Nothing is returned.
+    ''' Pads each input to at least L characters and cuts it into L-character records, the last one
+    ''' possibly shorter. Records from all inputs are appended in order, so L=4 and "ABCDEFGHIJ" give
+    ''' "ABCD", "EFGH", "IJ". An empty A returns Nothing. On any error a message box is shown and
+    ''' Nothing is returned.
     ''' </summary>
     Friend Function SplitRecords(ByVal A() As String, ByVal L As Integer) As String()
         ' breaks the current string into lines
@@ -119,7 +120,8 @@ Module modMain
                 ' Fix the record length when we are done
                 A(i1) = A(i1).PadRight(L)
 
-                chunk = A(i1).Length / L
+                ' A trailing part shorter than L is a record of its own.
+                chunk = Math.Ceiling(A(i1).Length / L)
 
                 For x = 0 To chunk - 1
 

@@ -96,8 +96,8 @@ Module Program
         Send(stream, BuildReply(lines))
     End Sub
 
-    ' Start record, data records of LinesPerRecord 256-character lines (never a single line,
-    ' since the client drops payloads of 256 characters or fewer), then the end record.
+    ' Start record, data records of LinesPerRecord 256-character lines (never a single line:
+    ' a short last record is padded with a blank line), then the end record.
     Function BuildReply(ByVal lines As List(Of String)) As String
         Dim reply As New StringBuilder()
         reply.Append(Record("01NN", ""))

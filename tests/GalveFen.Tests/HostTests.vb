@@ -82,6 +82,28 @@ Public Class HostTests
     End Sub
 
     <Fact>
+    Public Sub QdbiHostsHelpRecordJustOver200CharactersIsKept()
+        Dim port As Integer = FreePort()
+        ResetData("127.0.0.1", port.ToString, True)
+        Dim record = Function(status As String, payload As String) "{{[[" & ("QSYS MENUMAIN GENERAL         8101" & status).PadRight(106) & payload & "]]}}"
+        Dim host = SilentHost(port, "{{[[hello]]}}", record("01NN", "") & record("03NN", ""),
+                              record("02", HelpLine("ab", "short.pdf", 1).PadRight(120)) & record("03NN", ""))
+        Run(Sub() GalveFen.EntryPoint._MySocketProxy.ServerDataType = "QDBI")
+        Try
+            GetAllAndWait()
+        Finally
+            Run(Sub() GalveFen.EntryPoint._MySocketProxy.ServerDataType = "")
+            host.Stop()
+        End Try
+        Assert.Equal({"ab:short.pdf"}, Help(Path.Combine(DataDir, "GalveFen_0Doc.xml")).Rows.Cast(Of DataRow).Select(Function(r) r("CID") & ":" & r("Name")).ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub SplitRecordsKeepsAShortLastRecord()
+        Assert.Equal({"ABCD", "EFGH", "IJ"}, GalveFen.modMain.SplitRecords({"ABCDEFGHIJ"}, 4))
+    End Sub
+
+    <Fact>
     Public Sub DataFileCountsOnlyWithinClosedSections()
         Dim data As New GalveFen.DataFile
         data.SetupFile(Path.Combine(DataRoot, "rules"))
