@@ -96,7 +96,9 @@ Public Class DocFile
         Dim msg_start As Integer = LineIn.IndexOf("MSG:")
         Dim dllocalfilename_start As Integer = LineIn.IndexOf("Loaded:")
         Dim dlspeed_start As Integer = LineIn.IndexOf("Speed:")
-        Dim dlproc_seconds_start As Integer = LineIn.IndexOf("d ProcessingSeconds:")
+        ' The download time key "Seconds:" is looked for with the space before it, so the end of
+        ' "ProcessingSeconds:" is never taken for it. A missing key gives 0 and is skipped below.
+        Dim dlproc_seconds_start As Integer = LineIn.IndexOf(" Seconds:") + 1
         Dim dlseconds_start As Integer = LineIn.IndexOf("ProcessingSeconds:")
 
         ' The first matching keyword wins, checked without regard to case. A line holding both

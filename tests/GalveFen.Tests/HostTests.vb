@@ -128,7 +128,7 @@ Public Class HostTests
                                   "ShowPDF Name:a.pdf User:ANN CID:AB When:20261201 101112",
                                   "ShowPDF Name:b.pdf NamedDest:Ch2 User:BOB CID:ab When:20261202 101112",
                                   "showurl URL:http://x/y User:CAT CID:cd When:20261203 101112",
-                                  "Downloaded Name:c.pdf User:DAN CID:cd When:20261204 101112",
+                                  "Downloaded Name:c.pdf Loaded:c:\c.pdf/120KB Speed:40KB Seconds:3 ProcessingSeconds:2 User:DAN CID:cd When:20261204 101112",
                                   "NOAdobeReader Name:d.pdf User:EVE CID:cd When:20261205 101112",
                                   "badurl Name:http://bad User:FAY CID:cd When:20261206 101112",
                                   "filereaderror Name:e.pdf User:GUS CID:cd When:20261207 101112",
@@ -147,5 +147,7 @@ Public Class HostTests
             "showpdf|a.pdf||ANN|ab|20261201 101112", "showpdf_nd|b.pdf|Ch2|BOB|ab|20261202 101112", "showurl|http://x/y||CAT|cd|20261203 101112",
             "download_doc|c.pdf||DAN|cd|20261204 101112", "noadobe|d.pdf||EVE|cd|20261205 101112", "badurl|http://bad||FAY|cd|20261206 101112",
             "filereaderror|e.pdf||GUS|cd|20261207 101112", "helpdisabled|f.pdf||HAL|cd|20261208 101112", "showvideo|v1||IVY|cd|20261209 101112"}, rows)
+        Dim download As DataRow = doc.Data.Rows(3)
+        Assert.Equal({120D, 40D, 3D, 2D}, {download("DL_Size"), download("DL_Speed"), download("DL_Seconds"), download("DL_Proc_Seconds")})
     End Sub
 End Class
