@@ -27,6 +27,7 @@ Partial Public Class frmMain
     Private _ProcessHelpLog As Boolean = False
     Public Sub TerminateApplication(ByVal sender As Object, ByVal reason As System.String) Implements TELTANORSystem.TELTANORNetBase.ITerminator.TerminateApplication
         Dim msg As String = String.Format("QSSNETBase is about to terminate this application. {0} The reported cause is:{1}{2}", vbCrLf, vbCrLf, reason)
+        MsgBox(msg, MsgBoxStyle.Critical)
 
         ' The forced-termination flag is set before Close so that code run during closing can tell
         ' this shutdown apart from a user close.

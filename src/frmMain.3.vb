@@ -99,11 +99,11 @@ Partial Public Class frmMain
         If Me.Width < 300 Then Me.Width = 300
         Dim pt As New Point
         pt.X = CInt(QSSXDSProxy.SettingValue("GENERAL", "frmMain-TOP".ToUpper, CStr(0)))
-        ' A saved coordinate larger than the form's own size is reset to 0. For example, with
-        ' Height 768 a saved X of 900 becomes 0.
-        If Me.Height - pt.X < 0 Then pt.X = 0
+        ' A saved coordinate beyond the screen is reset to 0. For example, on a screen 1920 wide
+        ' a saved X of 2000 becomes 0.
+        If Screen.PrimaryScreen.WorkingArea.Width - pt.X < 0 Then pt.X = 0
         pt.Y = CInt(QSSXDSProxy.SettingValue("GENERAL", "frmMain-LEFT".ToUpper, CStr(0)))
-        If Me.Width - pt.Y < 0 Then pt.Y = 0
+        If Screen.PrimaryScreen.WorkingArea.Height - pt.Y < 0 Then pt.Y = 0
         Me.Location = pt
 
         ' The final size and position check runs after the saved values are applied.

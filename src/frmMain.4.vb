@@ -343,7 +343,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub qgCustomer_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles qgCustomer.DataError
-        MsgBox("Have grid data error>" + e.ToString)
+        MsgBox("Have grid data error>" + e.Exception.Message)
     End Sub
 
     Private Sub cbShowJobs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbShowJobs.CheckedChanged
@@ -387,9 +387,9 @@ Partial Public Class frmMain
         ' letting all later rows through.
         myDate = "#1/1/00#"
         If cbUseDate.Checked Then
-            ' DataTable Select reads # date literals in month/day/year order, whatever the user's
-            ' culture.
-            myDate = "#" + dtpLog.Value.ToString("MM/dd/yy") + "#"
+            ' DataTable Select reads # date literals in month/day/year order with "/", whatever
+            ' the user's culture, so the date is written in the invariant culture.
+            myDate = "#" + dtpLog.Value.ToString("MM/dd/yy", Globalization.CultureInfo.InvariantCulture) + "#"
         End If
 
         ' The comparison is strict, so a row stamped exactly at midnight on the chosen date is
@@ -532,9 +532,9 @@ Partial Public Class frmMain
     Private Sub qgLog_SortCompare(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewSortCompareEventArgs) Handles qgLog.SortCompare
         If e.Column.Index = 2 Then
             Try
-                ' Equal counts yield 1, not 0. A non-numeric cell makes CInt throw, which leaves
-                ' Handled False so the grid falls back to its default comparison.
-                e.SortResult = If(CInt(e.CellValue1) < CInt(e.CellValue2), -1, 1)
+                ' Equal counts yield 0. A non-numeric cell makes CInt throw, which leaves Handled
+                ' False so the grid falls back to its default comparison.
+                e.SortResult = CInt(e.CellValue1).CompareTo(CInt(e.CellValue2))
                 e.Handled = True
             Catch
             End Try

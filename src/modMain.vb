@@ -24,7 +24,7 @@ Module modMain
             bFormatter.Serialize(mStream, data)
 
             ' write the memory stream to a file
-            My.Computer.FileSystem.WriteAllBytes(path, mStream.GetBuffer, False)
+            My.Computer.FileSystem.WriteAllBytes(path, mStream.ToArray, False)
         Catch ex As Exception
             Throw ex
         End Try

@@ -90,7 +90,7 @@ Public Class WindowTests
                       "GENERAL" & vbTab & "FRMMAIN-WIDTH" & vbTab & "980" & vbTab & "main form - WIDTH",
                       "GENERAL" & vbTab & "FRMMAIN-TOP" & vbTab & "60" & vbTab & "main form - Top",
                       "GENERAL" & vbTab & "FRMMAIN-LEFT" & vbTab & "50" & vbTab & "main form - Left"}, SettingsLines)
-        Assert.Equal("pending", Ui.Customers(Path.Combine(DataDir, "GalveFen_1Customer.xml")).Rows(0)("Name"))
+        Assert.Equal("pending", Ui.Customers(customerFile).Rows(0)("Name"))
         Assert.Equal("12/01/2026", Eval(Function()
                                             GalveFen.My.Settings.Reload()
                                             Return GalveFen.My.Settings.DataCutoffDate
