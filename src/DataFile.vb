@@ -79,7 +79,7 @@ Public Class DataFile
             Dim TotalJobs As Int32 = GetTotalJobs()
             Dim TotalModules As Int32 = GetTotalModules()
             ' Each call appends a new snapshot and saves the result file at once.
-            pRF.ReplaceRow(pServer, pPort, TotalLogins, TotalJobs, TotalModules)
+            pRF.AddRow(pServer, pPort, TotalLogins, TotalJobs, TotalModules)
             pRF.WriteFile()
         Catch ex As Exception
 
@@ -130,7 +130,7 @@ Public Class DataFile
         Try
             Dim dstr As String
             Dim lToLoad As Boolean = False
-            Dim iCountLogins As Int32 = 0
+            Dim iCountJobs As Int32 = 0
             For Each dr As DataRow In _ds.Tables("Data").Rows
                 dstr = dr("Desc").ToString
                 If dstr.Contains("D2,CTL-PARMS-RFU,") Then
@@ -138,12 +138,12 @@ Public Class DataFile
 
                 ElseIf dstr.Contains("S=D-TASK") Then
                     lToLoad = False
-                    Return iCountLogins
+                    Return iCountJobs
                 ElseIf lToLoad And dstr.Contains("USER=") And dstr.Length > 20 Then
                     Try
                         Dim int1 As Int32
                         int1 = Val(dstr.Substring(0, 6))
-                        iCountLogins += int1
+                        iCountJobs += int1
                     Catch ex As Exception
 
                     End Try
@@ -165,14 +165,14 @@ Public Class DataFile
         Try
             Dim dstr As String
             Dim lToLoad As Boolean = False
-            Dim iCountLogins As Int32 = 0
+            Dim iCountModules As Int32 = 0
             For Each dr As DataRow In _ds.Tables("Data").Rows
                 dstr = (dr("Desc").ToString).TrimEnd()
                 If dstr.Contains("S1,RUN-COUNT,DES;D1,MOD-ID") Then
                     lToLoad = True
                 ElseIf dstr.Contains("S=D-USER") Then
                     lToLoad = False
-                    Return iCountLogins
+                    Return iCountModules
                 ElseIf lToLoad And dstr.Length > 11 Then
                     Try
                         ' Looks back from the end for the last space at index 9 or later. In "MODA
@@ -182,7 +182,7 @@ Public Class DataFile
                             If dstr.Substring(i - 1, 1) = " " And i < dstr.Length Then
                                 Dim int1 As Int32
                                 int1 = Val(dstr.Substring(i, dstr.Length - i))
-                                iCountLogins += int1
+                                iCountModules += int1
                                 Exit For
                             End If
                         Next

@@ -81,12 +81,12 @@ Public Class DocFile
         Dim MSG As String
         Dim dlsize As String = ""
         Dim dlspeed As String = ""
-        Dim dlseconds As String = ""
         Dim dlproc_seconds As String = ""
+        Dim dlseconds As String = ""
         dlsize = ""
         dlspeed = ""
-        dlseconds = ""
         dlproc_seconds = ""
+        dlseconds = ""
         Name = ""
         Named_Dest = ""
         MSG = ""
@@ -98,8 +98,8 @@ Public Class DocFile
         Dim dlspeed_start As Integer = LineIn.IndexOf("Speed:")
         ' The download time key "Seconds:" is looked for with the space before it, so the end of
         ' "ProcessingSeconds:" is never taken for it. A missing key gives 0 and is skipped below.
-        Dim dlproc_seconds_start As Integer = LineIn.IndexOf(" Seconds:") + 1
-        Dim dlseconds_start As Integer = LineIn.IndexOf("ProcessingSeconds:")
+        Dim dlseconds_start As Integer = LineIn.IndexOf(" Seconds:") + 1
+        Dim dlproc_seconds_start As Integer = LineIn.IndexOf("ProcessingSeconds:")
 
         ' The first matching keyword wins, checked without regard to case. A line holding both
         ' "ShowPDF" and "Downloaded" is stored as a PDF view.
@@ -152,11 +152,11 @@ Public Class DocFile
                 If dlspeed_start > 0 Then
                     dlspeed = LineIn.Substring(dlspeed_start + 6, LineIn.IndexOf("KB", dlspeed_start) - dlspeed_start - 6)
                 End If
-                If dlproc_seconds_start > 0 Then
-                    dlproc_seconds = LineIn.Substring(dlproc_seconds_start + 8, dlseconds_start - dlproc_seconds_start - 9)
-                End If
                 If dlseconds_start > 0 Then
-                    dlseconds = LineIn.Substring(dlseconds_start + 18, pos2 - dlseconds_start - 19)
+                    dlseconds = LineIn.Substring(dlseconds_start + 8, dlproc_seconds_start - dlseconds_start - 9)
+                End If
+                If dlproc_seconds_start > 0 Then
+                    dlproc_seconds = LineIn.Substring(dlproc_seconds_start + 18, pos2 - dlproc_seconds_start - 19)
                 End If
             Catch ex As Exception
 
@@ -237,8 +237,8 @@ Public Class DocFile
             row("DateTimeOfInfo") = CDate(dt.Substring(4, 2) + "/" + dt.Substring(6, 2) + "/" + dt.Substring(0, 4) + " " + dt.Substring(8, 2) + ":" + dt.Substring(10, 2) + ":" + dt.Substring(12, 2))
             row("DL_Size") = Val(dlsize)
             row("DL_Speed") = Val(dlspeed)
-            row("DL_Seconds") = Val(dlproc_seconds)
-            row("DL_Proc_Seconds") = Val(dlseconds)
+            row("DL_Seconds") = Val(dlseconds)
+            row("DL_Proc_Seconds") = Val(dlproc_seconds)
         Catch ex As Exception
 
         End Try

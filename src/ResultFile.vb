@@ -40,7 +40,7 @@ Public Class ResultFile
     ''' Appends a row stamped with the current time. Earlier rows for the same server and port are
     ''' kept.
     ''' </summary>
-    Public Sub ReplaceRow(ByVal pServer As String,
+    Public Sub AddRow(ByVal pServer As String,
                           ByVal pPort As String,
                           ByVal pTotalLogins As Int32,
                           ByVal pTotalJobs As Int32,
@@ -181,7 +181,7 @@ Public Class ResultFile
             dr("LastJob") = dr_lastdate("TotalJobs")
             dr("LastModule") = dr_lastdate("TotalModules")
 
-            Dim myindex As Integer = 0
+            Dim weekDays As Integer = 0
             Dim iDayDiff As Integer
             ' Days drops the partial day, so Monday 10:00 to Wednesday 09:00 is 1 day and iDayDiff
             ' is 2.
@@ -199,22 +199,22 @@ Public Class ResultFile
             For iLoopDate As Integer = 0 To iDayDiff - 1
                 Dim loopDay As DayOfWeek = CDate(dr_intdate("DateTime")).AddDays(iLoopDate).DayOfWeek
                 If loopDay <> DayOfWeek.Saturday And loopDay <> DayOfWeek.Sunday Then
-                    myindex += 1
+                    weekDays += 1
                 End If
             Next
             ' A span holding only Saturday and Sunday gives 0 weekdays. 1 is used instead so the
             ' divisions below are never by zero.
-            If myindex = 0 Then myindex = 1
-            dr("TotalDays") = myindex
+            If weekDays = 0 Then weekDays = 1
+            dr("TotalDays") = weekDays
             ' Integer / gives a Double, and Math.Round rounds halves to even, so 5 logins over 2
             ' days stores 2.
-            dr("LoginsPerDay") = Math.Round((CInt(dr_lastdate("TotalLogins")) - CInt(dr_intdate("TotalLogins"))) / myindex)
+            dr("LoginsPerDay") = Math.Round((CInt(dr_lastdate("TotalLogins")) - CInt(dr_intdate("TotalLogins"))) / weekDays)
             ' Figures below 0 or above 5000 are still stored. The message only warns.
-            If Val(dr("LoginsPerDay").ToString()) > 5000 Or Val(dr("LoginsPerDay").ToString()) < 0 Then MsgBox("LoginsPerDay out of range>" & dr("LoginsPerDay").ToString() & " for " & dr("Server").ToString & ". LastDR TotalLogins:" & dr_lastdate("TotalLogins").ToString & ". IDR TotalLogins:" & dr_intdate("TotalLogins").ToString & ". days:" & myindex)
-            dr("JobsPerDay") = Math.Round((CInt(dr_lastdate("TotalJobs")) - CInt(dr_intdate("TotalJobs"))) / myindex)
-            If Val(dr("JobsPerDay").ToString()) > 5000 Or Val(dr("JobsPerDay").ToString()) < 0 Then MsgBox("JobsPerDay out of range>" & dr("JobsPerDay").ToString() & " for " & dr("Server").ToString & ". LastDR totaljobs:" & dr_lastdate("TotalJobs").ToString & ". IDR totaljobs:" & dr_intdate("TotalJobs").ToString & ". days:" & myindex)
+            If Val(dr("LoginsPerDay").ToString()) > 5000 Or Val(dr("LoginsPerDay").ToString()) < 0 Then MsgBox("LoginsPerDay out of range>" & dr("LoginsPerDay").ToString() & " for " & dr("Server").ToString & ". LastDR TotalLogins:" & dr_lastdate("TotalLogins").ToString & ". IDR TotalLogins:" & dr_intdate("TotalLogins").ToString & ". days:" & weekDays)
+            dr("JobsPerDay") = Math.Round((CInt(dr_lastdate("TotalJobs")) - CInt(dr_intdate("TotalJobs"))) / weekDays)
+            If Val(dr("JobsPerDay").ToString()) > 5000 Or Val(dr("JobsPerDay").ToString()) < 0 Then MsgBox("JobsPerDay out of range>" & dr("JobsPerDay").ToString() & " for " & dr("Server").ToString & ". LastDR totaljobs:" & dr_lastdate("TotalJobs").ToString & ". IDR totaljobs:" & dr_intdate("TotalJobs").ToString & ". days:" & weekDays)
             If CInt(dr_lastdate("TotalModules")) < CInt(dr_intdate("TotalModules")) Then MsgBox("crap")
-            dr("ModulesPerDay") = Math.Round((CInt(dr_lastdate("TotalModules")) - CInt(dr_intdate("TotalModules"))) / myindex)
+            dr("ModulesPerDay") = Math.Round((CInt(dr_lastdate("TotalModules")) - CInt(dr_intdate("TotalModules"))) / weekDays)
             If Val(dr("ModulesPerDay").ToString()) > 5000 Or Val(dr("ModulesPerDay").ToString()) < 0 Then MsgBox("ModulesPerDay out of range(max?2000>" & dr("ModulesPerDay").ToString() & " for " & dr("Server").ToString)
             dr.AcceptChanges()
         Catch ex As Exception

@@ -370,7 +370,7 @@ Partial Public Class frmMain
 
         Static strData As String = ""
         Static helpData As String = ""
-        Dim masterSessionID As String
+        Dim logStartDate As String
         strData = strData & receiveData
 
         If Me.cbShowAllData.Checked Then
@@ -447,9 +447,9 @@ Partial Public Class frmMain
                                 ' sent as exactly 8 characters in yyyyMMdd form, which already
                                 ' fills the padded width.
                                 Dim GalveFenDate As Date = Now.AddDays(-30)
-                                masterSessionID = (GalveFenDate.ToString("yyyyMMdd") & "        ").Substring(0, 8)
+                                logStartDate = (GalveFenDate.ToString("yyyyMMdd") & "        ").Substring(0, 8)
 
-                                ClientSocket1.Send(ClientSocket1.SentinelBegin & "QSYS MENUMAIN GENERAL         81" & Space(74) & "h".ToLower & "0010000000000256" & masterSessionID & ClientSocket1.SentinelEnd)
+                                ClientSocket1.Send(ClientSocket1.SentinelBegin & "QSYS MENUMAIN GENERAL         81" & Space(74) & "h".ToLower & "0010000000000256" & logStartDate & ClientSocket1.SentinelEnd)
                             End If
                         End If
                     End If

@@ -18,19 +18,19 @@ Partial Public Class frmMain
 #Region " Functions "
 
     Private Sub AddHelpData(ByVal data As String)
-        Dim mynames() As String
+        Dim records() As String
         Dim strLine As String
         Dim bDataServer As Boolean
-        Dim mystring As String
-        Dim strstring As String
+        Dim payload As String
+        Dim slice As String
         Dim intlenstring As Integer
         Dim intLinesProcessed As Integer
         Dim i, j As Integer
         Me.BeginInvoke(New UpdateUIHandler(AddressOf Me.ShowEvent), New Object() {" AddHelpData - Have Data:", data.Length.ToString()})
-        mynames = Strings.Split(data, ClientSocket1.SentinelBegin)
+        records = Strings.Split(data, ClientSocket1.SentinelBegin)
         strLine = ""
-        mystring = ""
-        strstring = ""
+        payload = ""
+        slice = ""
         intlenstring = 0
         ' The QDBI server type accepts records over 200 characters. The other path needs over 255.
         ' Apart from that, the two loops match.
@@ -45,41 +45,41 @@ Partial Public Class frmMain
 
             Try
                 If bDataServer Then
-                    For i = 0 To mynames.Length - 1
-                        If mynames(i) <> Nothing And (mynames(i)).Length > 114 Then
+                    For i = 0 To records.Length - 1
+                        If records(i) <> Nothing And (records(i)).Length > 114 Then
                             ' Records that contain any of these three codes are skipped.
-                            If InStr(mynames(i).ToString, "010100NN") < 1 And InStr(mynames(i).ToString, "810101NN") < 1 And InStr(mynames(i).ToString, "810103NN") < 1 Then
-                                If mynames(i).ToString.Length > 200 Then
+                            If InStr(records(i).ToString, "010100NN") < 1 And InStr(records(i).ToString, "810101NN") < 1 And InStr(records(i).ToString, "810103NN") < 1 Then
+                                If records(i).ToString.Length > 200 Then
                                     Try
                                         ' Each record is taken as a 106-character header plus 4
                                         ' trailing characters around the payload. For example, a
                                         ' 300-character record gives the 190 characters from index
                                         ' 106 through 295.
-                                        mystring = mynames(i).ToString.Substring(106, mynames(i).ToString.Length - 110)
+                                        payload = records(i).ToString.Substring(106, records(i).ToString.Length - 110)
                                         ' Any payload produces rows, so a record just over the
                                         ' threshold above is kept too.
-                                        If mystring.Length > 0 Then
+                                        If payload.Length > 0 Then
                                             ' The payload is stored in 256-character slices, and
                                             ' the last slice is shorter. For example, 600
                                             ' characters become slices at 0, 256 and 512, with
                                             ' lengths 256, 256 and 88.
-                                            For j = 0 To mystring.Length - 1 Step 256
+                                            For j = 0 To payload.Length - 1 Step 256
                                                 intlenstring = 256
-                                                If j + 256 > mystring.Length Then
-                                                    intlenstring = mystring.Length - j
+                                                If j + 256 > payload.Length Then
+                                                    intlenstring = payload.Length - j
                                                 End If
-                                                strstring = mystring.Substring(j, intlenstring)
-                                                If InStr(strstring, vbCrLf) > 0 Then
+                                                slice = payload.Substring(j, intlenstring)
+                                                If InStr(slice, vbCrLf) > 0 Then
                                                     ' Each CRLF becomes two spaces, so the slice keeps
                                                     ' its length and each row stays on one line in
                                                     ' strLine, which uses CRLF as its row separator.
-                                                    strstring = strstring.Replace(vbCrLf, "  ")
+                                                    slice = slice.Replace(vbCrLf, "  ")
                                                 End If
                                                 ' Whitespace-only slices are neither stored nor
                                                 ' counted in the "Lines:" total.
-                                                If strstring.Trim.Length > 0 Then
-                                                    _LogFile.AddRow(strstring, ClientSocket1.Port)
-                                                    strLine = strLine & strstring & vbCrLf
+                                                If slice.Trim.Length > 0 Then
+                                                    _LogFile.AddRow(slice, ClientSocket1.Port)
+                                                    strLine = strLine & slice & vbCrLf
                                                     intLinesProcessed += 1
                                                 End If
                                             Next
@@ -92,25 +92,25 @@ Partial Public Class frmMain
                         End If
                     Next
                 Else
-                    For i = 0 To mynames.Length - 1
-                        If mynames(i) <> Nothing And (mynames(i)).Length > 114 Then
-                            If InStr(mynames(i).ToString, "010100NN") < 1 And InStr(mynames(i).ToString, "810101NN") < 1 And InStr(mynames(i).ToString, "810103NN") < 1 Then
-                                If mynames(i).ToString.Length > 255 Then
+                    For i = 0 To records.Length - 1
+                        If records(i) <> Nothing And (records(i)).Length > 114 Then
+                            If InStr(records(i).ToString, "010100NN") < 1 And InStr(records(i).ToString, "810101NN") < 1 And InStr(records(i).ToString, "810103NN") < 1 Then
+                                If records(i).ToString.Length > 255 Then
                                     Try
-                                        mystring = mynames(i).ToString.Substring(106, mynames(i).ToString.Length - 110)
-                                        If mystring.Length > 0 Then
-                                            For j = 0 To mystring.Length - 1 Step 256
+                                        payload = records(i).ToString.Substring(106, records(i).ToString.Length - 110)
+                                        If payload.Length > 0 Then
+                                            For j = 0 To payload.Length - 1 Step 256
                                                 intlenstring = 256
-                                                If j + 256 > mystring.Length Then
-                                                    intlenstring = mystring.Length - j
+                                                If j + 256 > payload.Length Then
+                                                    intlenstring = payload.Length - j
                                                 End If
-                                                strstring = mystring.Substring(j, intlenstring)
-                                                If InStr(strstring, vbCrLf) > 0 Then
-                                                    strstring = strstring.Replace(vbCrLf, "  ")
+                                                slice = payload.Substring(j, intlenstring)
+                                                If InStr(slice, vbCrLf) > 0 Then
+                                                    slice = slice.Replace(vbCrLf, "  ")
                                                 End If
-                                                If strstring.Trim.Length > 0 Then
-                                                    _LogFile.AddRow(strstring, ClientSocket1.Port)
-                                                    strLine = strLine & strstring & vbCrLf
+                                                If slice.Trim.Length > 0 Then
+                                                    _LogFile.AddRow(slice, ClientSocket1.Port)
+                                                    strLine = strLine & slice & vbCrLf
                                                     intLinesProcessed += 1
                                                 End If
                                             Next
@@ -141,42 +141,42 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub ProcessData(ByVal data As String)
-        Dim mynames() As String
+        Dim records() As String
         Dim strLine As String
-        Dim mystring As String
-        Dim strstring As String
+        Dim slice As String
+        Dim payload As String
 
         Dim i, j, intLinesProcessed As Integer
         Dim intlenstring As Integer
         Me.BeginInvoke(New UpdateUIHandler(AddressOf Me.ShowEvent), New Object() {" ProcessData - Have Data:", data.Length.ToString()})
-        mynames = Strings.Split(data, ClientSocket1.SentinelBegin)
+        records = Strings.Split(data, ClientSocket1.SentinelBegin)
         strLine = ""
-        mystring = ""
-        strstring = ""
+        slice = ""
+        payload = ""
         intlenstring = 0
         ' There is one data file per customer name and port.
         _DataFile.SetupFile(TELTANORGlobal.TELTANORPathDataRoot & "\GalveFenData\GalveFen_3Data_" & ClientSocket1.CurrentCustomerName & "_" & ClientSocket1.CurrentPort.ToString())
 
         Try
-            For i = 0 To mynames.Length - 1
-                If mynames(i) <> Nothing And (mynames(i)).Length > 114 Then
-                    If InStr(mynames(i).ToString, "010100NN") < 1 And InStr(mynames(i).ToString, "810101NN") < 1 And InStr(mynames(i).ToString, "810103NN") < 1 Then
-                        If mynames(i).ToString.Length > 255 Then
+            For i = 0 To records.Length - 1
+                If records(i) <> Nothing And (records(i)).Length > 114 Then
+                    If InStr(records(i).ToString, "010100NN") < 1 And InStr(records(i).ToString, "810101NN") < 1 And InStr(records(i).ToString, "810103NN") < 1 Then
+                        If records(i).ToString.Length > 255 Then
                             Try
-                                strstring = CType(mynames(i).ToString.Substring(106, mynames(i).ToString.Length - 110), String)
-                                If strstring.Length > 0 Then
-                                    For j = 0 To strstring.Length - 1 Step 256
+                                payload = CType(records(i).ToString.Substring(106, records(i).ToString.Length - 110), String)
+                                If payload.Length > 0 Then
+                                    For j = 0 To payload.Length - 1 Step 256
                                         intlenstring = 256
-                                        If j + 256 > strstring.Length Then
-                                            intlenstring = strstring.Length - j
+                                        If j + 256 > payload.Length Then
+                                            intlenstring = payload.Length - j
                                         End If
-                                        mystring = CType(strstring.Substring(j, intlenstring), String)
-                                        If InStr(mystring, vbCrLf) > 0 Then
-                                            mystring = mystring.Replace(vbCrLf, "  ")
+                                        slice = CType(payload.Substring(j, intlenstring), String)
+                                        If InStr(slice, vbCrLf) > 0 Then
+                                            slice = slice.Replace(vbCrLf, "  ")
                                         End If
-                                        If mystring.Trim.Length > 0 Then
-                                            _DataFile.AddRow(mystring)
-                                            strLine = strLine & mystring & vbCrLf
+                                        If slice.Trim.Length > 0 Then
+                                            _DataFile.AddRow(slice)
+                                            strLine = strLine & slice & vbCrLf
                                             intLinesProcessed += 1
                                         End If
                                     Next

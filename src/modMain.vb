@@ -167,7 +167,7 @@ Module modMain
         End Try
     End Sub
 
-    Friend Sub SetUpAccouctClass(ByRef actin As TELTANORAccountClass, ByVal dist As String, ByVal year As String,
+    Friend Sub SetUpAccountClass(ByRef actin As TELTANORAccountClass, ByVal dist As String, ByVal year As String,
                                  ByVal ValidDistrictYear As Boolean,
                                  Optional ByVal booShowQuestion As Boolean = False)
         Dim mynodedistrict As GLDSYS.DISTRICT

@@ -45,7 +45,7 @@ Public Module Ui
         customers.WriteFile()
         Dim results As New GalveFen.ResultFile
         results.SetupFile(Path.Combine(DataDir, "GalveFen_2Result.xml"))
-        results.ReplaceRow("saved1", "29624", 10, 2, 3)
+        results.AddRow("saved1", "29624", 10, 2, 3)
         results.WriteFile()
         File.WriteAllText(Path.Combine(DataDir, "GalveFen_0Doc.xml"), HelpLogXml("29624", "ShowPDF Name:a.pdf User:ANN CID:ab When:20261201 101010"))
         File.WriteAllLines(Path.Combine(DataRoot, "QSSXDS_tester.settings"), {

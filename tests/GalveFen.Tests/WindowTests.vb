@@ -26,7 +26,7 @@ Public Class WindowTests
         Run(Sub()
                 For Each row As DataRow In GalveFen.EntryPoint._CustomerFile.Data.Rows
                     row("LastLogin") = 9 : row("LoginsPerDay") = 4
-                    GalveFen.EntryPoint._ResultFile.ReplaceRow(row("Name").ToString, row("Port").ToString, 9, 1, 1)
+                    GalveFen.EntryPoint._ResultFile.AddRow(row("Name").ToString, row("Port").ToString, 9, 1, 1)
                 Next
                 GalveFen.EntryPoint._CustomerFile.WriteFile()
                 GalveFen.EntryPoint._ResultFile.WriteFile()
