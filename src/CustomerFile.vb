@@ -178,8 +178,6 @@ Public Class CustomerFile
     Public Sub UpdateCustomerCounts(ByVal pRF As GalveFen.ResultFile)
         Dim ForceRefresh As Boolean = False
 
-        Dim nrow As Data.DataRow
-        nrow = _ds.Tables("Data").NewRow
         Dim row As DataRow
         For Each row In _ds.Tables("Data").Rows
             Try

@@ -239,9 +239,8 @@ Module EntryPoint
     Friend Function ReturnGLDSYSDistrictMF(ByVal district As String, ByVal year As String) As GLDSYS.DISTRICT
 
         Try
-            Dim myBaseDictionary As New Dictionary(Of String, IMasterfileRetriever)
-            Dim [myClass] As New GLDSYS.DISTRICT(Nothing)
-            myBaseDictionary = QSSXDSProxy.GetMasterfileObjectsDictionary("DISTRICT1")
+            Dim [myClass] As GLDSYS.DISTRICT
+            Dim myBaseDictionary As Dictionary(Of String, IMasterfileRetriever) = QSSXDSProxy.GetMasterfileObjectsDictionary("DISTRICT1")
             For Each kvp In myBaseDictionary
                 [myClass] = CType(kvp.Value, GLDSYS.DISTRICT)
                 With [myClass]
@@ -260,14 +259,12 @@ Module EntryPoint
         On Error GoTo GTASK_Err
         Dim objtemp As Object
         Dim dicInputs As New Dictionary(Of String, Object)
-        Dim st As String
         dicInputs.Clear()
 
         QSSXDSProxy.SetupMF("GLDSYS.DISTRICT", "DISTRICT1", dicInputs, "No", "No", "Yes", "NO VALUE!", "Yes", "Yes", "NO VALUE!", "Yes", "Yes", "NO VALUE!", "")
-        ' ReturnGLDSYSDistrictMF reads the masterfile back under this same key.
-        st = "DISTRICT1"
         objtemp = QSSXDSProxy.ReturnMFAsObjectDictionary(dicInputs, New GLDSYS.DISTRICT(Nothing), _MySocketProxy.ServerDataType)
-        QSSXDSProxy.AddToMasterFileDictionary(st, objtemp)
+        ' ReturnGLDSYSDistrictMF reads the masterfile back under this same key.
+        QSSXDSProxy.AddToMasterFileDictionary("DISTRICT1", objtemp)
         ' Let our task continue
         _InfoReturned = True
 

@@ -325,37 +325,37 @@ Partial Public Class frmMain
     End Sub
     Private Sub SetupIcons()
         With Me
-            .mnuClearSettings.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoTRASH24").ToBitmap, System.Drawing.Bitmap)
-            .mnuShowStatus.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoQSSSTUDENTINFO24").ToBitmap, System.Drawing.Bitmap)
-            .mnuExit.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoEXITS24").ToBitmap, System.Drawing.Bitmap)
-            .tsmGridOutput.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoTABLE24").ToBitmap, System.Drawing.Bitmap)
-            .tsmUpdate.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoQSSPERPAYQUERY24").ToBitmap, System.Drawing.Bitmap)
+            .mnuClearSettings.Image = TELTANORGlobal.GetTELTANORIcon("icoTRASH24").ToBitmap
+            .mnuShowStatus.Image = TELTANORGlobal.GetTELTANORIcon("icoQSSSTUDENTINFO24").ToBitmap
+            .mnuExit.Image = TELTANORGlobal.GetTELTANORIcon("icoEXITS24").ToBitmap
+            .tsmGridOutput.Image = TELTANORGlobal.GetTELTANORIcon("icoTABLE24").ToBitmap
+            .tsmUpdate.Image = TELTANORGlobal.GetTELTANORIcon("icoQSSPERPAYQUERY24").ToBitmap
         End With
 
-        tsbGetAll.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoPENCILSMALL24").ToBitmap, System.Drawing.Bitmap)
-        tsbUpdate2.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoBINOCULR24").ToBitmap, System.Drawing.Bitmap)
-        tsbUpdate.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoFLOPPY24").ToBitmap, System.Drawing.Bitmap)
-        tsbImport.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoCREATERAW24").ToBitmap, System.Drawing.Bitmap)
-        tsbInspect.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoSEARCH224").ToBitmap, System.Drawing.Bitmap)
-        tsbChange.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoUP24").ToBitmap, System.Drawing.Bitmap)
+        tsbGetAll.Image = TELTANORGlobal.GetTELTANORIcon("icoPENCILSMALL24").ToBitmap
+        tsbUpdate2.Image = TELTANORGlobal.GetTELTANORIcon("icoBINOCULR24").ToBitmap
+        tsbUpdate.Image = TELTANORGlobal.GetTELTANORIcon("icoFLOPPY24").ToBitmap
+        tsbImport.Image = TELTANORGlobal.GetTELTANORIcon("icoCREATERAW24").ToBitmap
+        tsbInspect.Image = TELTANORGlobal.GetTELTANORIcon("icoSEARCH224").ToBitmap
+        tsbChange.Image = TELTANORGlobal.GetTELTANORIcon("icoUP24").ToBitmap
 
-        tsbDelete.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoDELETE24").ToBitmap, System.Drawing.Bitmap)
-        tsbDeleteAll.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoCANCEL24").ToBitmap, System.Drawing.Bitmap)
-        tsbGridOutput.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoTABLE24").ToBitmap, System.Drawing.Bitmap)
-        tsbClear.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoERASE24").ToBitmap, System.Drawing.Bitmap)
+        tsbDelete.Image = TELTANORGlobal.GetTELTANORIcon("icoDELETE24").ToBitmap
+        tsbDeleteAll.Image = TELTANORGlobal.GetTELTANORIcon("icoCANCEL24").ToBitmap
+        tsbGridOutput.Image = TELTANORGlobal.GetTELTANORIcon("icoTABLE24").ToBitmap
+        tsbClear.Image = TELTANORGlobal.GetTELTANORIcon("icoERASE24").ToBitmap
 
-        tsbClearCustomer.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoERASE24").ToBitmap, System.Drawing.Bitmap)
+        tsbClearCustomer.Image = TELTANORGlobal.GetTELTANORIcon("icoERASE24").ToBitmap
 
-        tsbPrint.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoPRINTSCREEN24").ToBitmap, System.Drawing.Bitmap)
+        tsbPrint.Image = TELTANORGlobal.GetTELTANORIcon("icoPRINTSCREEN24").ToBitmap
 
         tsbAdd.ToolTipText = "Add [Ctrl+F6]"
-        tsbAdd.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoCREATE24").ToBitmap, System.Drawing.Bitmap)
+        tsbAdd.Image = TELTANORGlobal.GetTELTANORIcon("icoCREATE24").ToBitmap
 
         tsbGetOne.ToolTipText = "Get One Site"
-        tsbGetOne.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoFOLDEROPTION24").ToBitmap, System.Drawing.Bitmap)
+        tsbGetOne.Image = TELTANORGlobal.GetTELTANORIcon("icoFOLDEROPTION24").ToBitmap
 
         tsbGetAll.ToolTipText = "Get All Sites"
-        tsbGetAll.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoFOLDEROPTIONS24").ToBitmap, System.Drawing.Bitmap)
+        tsbGetAll.Image = TELTANORGlobal.GetTELTANORIcon("icoFOLDEROPTIONS24").ToBitmap
         ToolStripSeparator3.Visible = True
 
         tsbUpdate.Visible = True

@@ -57,25 +57,23 @@ Partial Public Class frmMain
         ' not saved.
         If modMain.booClearSettingsOnExit Then
             Try
-                Dim res As Integer = QSSXDSProxy.AddSettingsUpdate("", "", "", "", True)
+                QSSXDSProxy.AddSettingsUpdate("", "", "", "", True)
                 QSSXDSProxy.UpdateSettings()
             Catch ex As Exception
             End Try
             Exit Sub
         End If
 
-        Dim Index As Integer
-
         Try
 
-            Index = QSSXDSProxy.AddSettingsUpdate("GENERAL", "", "", "", True)
+            QSSXDSProxy.AddSettingsUpdate("GENERAL", "", "", "", True)
 
-            Index = QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMain-HEIGHT".ToUpper, Me.Height.ToString, "main form - HEIGHT", False)
-            Index = QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMain-WIDTH".ToUpper, Me.Width.ToString, "main form - WIDTH", False)
+            QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMain-HEIGHT".ToUpper, Me.Height.ToString, "main form - HEIGHT", False)
+            QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMain-WIDTH".ToUpper, Me.Width.ToString, "main form - WIDTH", False)
             ' TOP stores Location.X and LEFT stores Location.Y. ApplySettings reads them back
             ' the same way, so any change must be made in both places.
-            Index = QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMain-TOP".ToUpper, Me.Location.X.ToString, "main form - Top", False)
-            Index = QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMain-LEFT".ToUpper, Me.Location.Y.ToString, "main form - Left", False)
+            QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMain-TOP".ToUpper, Me.Location.X.ToString, "main form - Top", False)
+            QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMain-LEFT".ToUpper, Me.Location.Y.ToString, "main form - Left", False)
 
             QSSXDSProxy.UpdateSettings()
 
@@ -194,10 +192,6 @@ Partial Public Class frmMain
         Call SetupIcons()
 
         Call RegisterEventDelegates()
-
-        Dim appName = TELTANORGlobal.ApplicationFriendlyName
-
-        Dim userdd = TELTANORClass.UserDiName
 
         Try
             Call ApplySettings()
@@ -369,7 +363,6 @@ Partial Public Class frmMain
     Private Sub ClientSocket1_Receive(ByVal receiveData As String) Handles ClientSocket1.Receive
 
         Static strData As String = ""
-        Static helpData As String = ""
         Dim logStartDate As String
         strData = strData & receiveData
 
@@ -416,7 +409,7 @@ Partial Public Class frmMain
                     ClientSocket1.SentinelEnd = receiveData.Substring(receiveData.Length - 4, 4)
                     Me.BeginInvoke(New UpdateUIHandler(AddressOf ShowEvent), New Object() {" Have Header:", strData.Length.ToString})
                     ' Request for status data, wrapped in the sentinels taken from the header.
-                    ClientSocket1.Send(ClientSocket1.SentinelBegin & "QSYS MENUMAIN GENERAL         81" & Space(74) & "q".ToLower & "0010000000000256" & ClientSocket1.SentinelEnd)
+                    ClientSocket1.Send(ClientSocket1.SentinelBegin & "QSYS MENUMAIN GENERAL         81" & Space(74) & "q" & "0010000000000256" & ClientSocket1.SentinelEnd)
                 End If
                 strData = ""
             Else
@@ -443,13 +436,11 @@ Partial Public Class frmMain
                                 ClientSocket1.TimeOutEnabled = False
                                 ClientSocket1.TimeOutEnabled = True
                                 Me.BeginInvoke(New UpdateUIHandler(AddressOf ShowEvent), New Object() {"Done with data", " Ask for Logs"})
-                                ' The log request asks for the last 30 days. The start date is
-                                ' sent as exactly 8 characters in yyyyMMdd form, which already
-                                ' fills the padded width.
-                                Dim GalveFenDate As Date = Now.AddDays(-30)
-                                logStartDate = (GalveFenDate.ToString("yyyyMMdd") & "        ").Substring(0, 8)
+                                ' The log request asks for the last 30 days, from a start date
+                                ' sent in yyyyMMdd form.
+                                logStartDate = Now.AddDays(-30).ToString("yyyyMMdd")
 
-                                ClientSocket1.Send(ClientSocket1.SentinelBegin & "QSYS MENUMAIN GENERAL         81" & Space(74) & "h".ToLower & "0010000000000256" & logStartDate & ClientSocket1.SentinelEnd)
+                                ClientSocket1.Send(ClientSocket1.SentinelBegin & "QSYS MENUMAIN GENERAL         81" & Space(74) & "h" & "0010000000000256" & logStartDate & ClientSocket1.SentinelEnd)
                             End If
                         End If
                     End If

@@ -46,16 +46,16 @@ Partial Public Class frmMain
             Try
                 If bDataServer Then
                     For i = 0 To records.Length - 1
-                        If records(i) <> Nothing And (records(i)).Length > 114 Then
+                        If records(i) <> Nothing And records(i).Length > 114 Then
                             ' Records that contain any of these three codes are skipped.
-                            If InStr(records(i).ToString, "010100NN") < 1 And InStr(records(i).ToString, "810101NN") < 1 And InStr(records(i).ToString, "810103NN") < 1 Then
-                                If records(i).ToString.Length > 200 Then
+                            If InStr(records(i), "010100NN") < 1 And InStr(records(i), "810101NN") < 1 And InStr(records(i), "810103NN") < 1 Then
+                                If records(i).Length > 200 Then
                                     Try
                                         ' Each record is taken as a 106-character header plus 4
                                         ' trailing characters around the payload. For example, a
                                         ' 300-character record gives the 190 characters from index
                                         ' 106 through 295.
-                                        payload = records(i).ToString.Substring(106, records(i).ToString.Length - 110)
+                                        payload = records(i).Substring(106, records(i).Length - 110)
                                         ' Any payload produces rows, so a record just over the
                                         ' threshold above is kept too.
                                         If payload.Length > 0 Then
@@ -93,11 +93,11 @@ Partial Public Class frmMain
                     Next
                 Else
                     For i = 0 To records.Length - 1
-                        If records(i) <> Nothing And (records(i)).Length > 114 Then
-                            If InStr(records(i).ToString, "010100NN") < 1 And InStr(records(i).ToString, "810101NN") < 1 And InStr(records(i).ToString, "810103NN") < 1 Then
-                                If records(i).ToString.Length > 255 Then
+                        If records(i) <> Nothing And records(i).Length > 114 Then
+                            If InStr(records(i), "010100NN") < 1 And InStr(records(i), "810101NN") < 1 And InStr(records(i), "810103NN") < 1 Then
+                                If records(i).Length > 255 Then
                                     Try
-                                        payload = records(i).ToString.Substring(106, records(i).ToString.Length - 110)
+                                        payload = records(i).Substring(106, records(i).Length - 110)
                                         If payload.Length > 0 Then
                                             For j = 0 To payload.Length - 1 Step 256
                                                 intlenstring = 256
@@ -159,18 +159,18 @@ Partial Public Class frmMain
 
         Try
             For i = 0 To records.Length - 1
-                If records(i) <> Nothing And (records(i)).Length > 114 Then
-                    If InStr(records(i).ToString, "010100NN") < 1 And InStr(records(i).ToString, "810101NN") < 1 And InStr(records(i).ToString, "810103NN") < 1 Then
-                        If records(i).ToString.Length > 255 Then
+                If records(i) <> Nothing And records(i).Length > 114 Then
+                    If InStr(records(i), "010100NN") < 1 And InStr(records(i), "810101NN") < 1 And InStr(records(i), "810103NN") < 1 Then
+                        If records(i).Length > 255 Then
                             Try
-                                payload = CType(records(i).ToString.Substring(106, records(i).ToString.Length - 110), String)
+                                payload = records(i).Substring(106, records(i).Length - 110)
                                 If payload.Length > 0 Then
                                     For j = 0 To payload.Length - 1 Step 256
                                         intlenstring = 256
                                         If j + 256 > payload.Length Then
                                             intlenstring = payload.Length - j
                                         End If
-                                        slice = CType(payload.Substring(j, intlenstring), String)
+                                        slice = payload.Substring(j, intlenstring)
                                         If InStr(slice, vbCrLf) > 0 Then
                                             slice = slice.Replace(vbCrLf, "  ")
                                         End If
@@ -461,7 +461,7 @@ Partial Public Class frmMain
             qgLog.SetCellValue(0, j, myProcessCounts(j))
             qgLog.SetCellValue(2, j, iCount(j))
             dTotal += iCount(j)
-            qgLog.SetCellValue(1, j, myportCounts(j).ToString)
+            qgLog.SetCellValue(1, j, myportCounts(j))
         Next
         qgLog.Visible = True
         ' The total equals the number of rows that matched the filter.

@@ -48,7 +48,6 @@ Module modMain
     Friend Sub ClipBoardCopyRowsFromGrid(ByVal dgv As DataGridView)
 
         If dgv.SelectedRows.Count > 0 Then
-            Dim row As DataGridViewRow = dgv.SelectedRows(0)
 
 
             'Add the selection to the clipboard
@@ -109,8 +108,6 @@ Module modMain
         Dim y As Integer
         Dim Arr() As String
 
-        Dim mstrDataIn As String
-
         Try
 
             Dim i1 As Integer
@@ -130,7 +127,6 @@ Module modMain
                     ReDim Preserve Arr(y - 1)
 
                     ' Grab the current record
-                    mstrDataIn = Mid$(A(i1), I, L)
                     Arr(y - 1) = Mid$(A(i1), I, L)
                     I = I + L
                 Next x
@@ -245,7 +241,7 @@ Module modMain
         Dim i1, i1a, x As Integer
 
 
-        strCurrentSecDI = EntryPoint._SecuritySettings("CHGDI")
+        strCurrentSecDI = EntryPoint._SecuritySettings(USERSEC_CHGDI)
 
         cmb.Clear()
 
@@ -301,7 +297,7 @@ Module modMain
         strSetListTo = SetListTo
 
 
-        strFY = EntryPoint._SecuritySettings("CHGFY")
+        strFY = EntryPoint._SecuritySettings(USERSEC_CHGFY)
 
         cmb.Clear()
 
