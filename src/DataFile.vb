@@ -105,10 +105,8 @@ Public Class DataFile
                     Return iCountLogins
                 ElseIf lToLoad And dstr.Length > 70 Then
                     Try
-                        Dim int1 As Int32
                         ' Val reads the leading number and gives 0 for blank or non-numeric text.
-                        int1 = Val(dstr.Substring(46, 9))
-                        iCountLogins += int1
+                        iCountLogins += CInt(Val(dstr.Substring(46, 9)))
                     Catch ex As Exception
 
                     End Try
@@ -141,9 +139,7 @@ Public Class DataFile
                     Return iCountJobs
                 ElseIf lToLoad And dstr.Contains("USER=") And dstr.Length > 20 Then
                     Try
-                        Dim int1 As Int32
-                        int1 = Val(dstr.Substring(0, 6))
-                        iCountJobs += int1
+                        iCountJobs += CInt(Val(dstr.Substring(0, 6)))
                     Catch ex As Exception
 
                     End Try
@@ -180,9 +176,7 @@ Public Class DataFile
                         ' space comes earlier adds nothing.
                         For i As Int32 = dstr.TrimEnd().Length To 10 Step -1
                             If dstr.Substring(i - 1, 1) = " " And i < dstr.Length Then
-                                Dim int1 As Int32
-                                int1 = Val(dstr.Substring(i, dstr.Length - i))
-                                iCountModules += int1
+                                iCountModules += CInt(Val(dstr.Substring(i, dstr.Length - i)))
                                 Exit For
                             End If
                         Next

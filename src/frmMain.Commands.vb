@@ -80,7 +80,7 @@ Partial Public Class frmMain
 
                     cmdPrintScreen()
 
-                Case "Import Host Data", "Import Host Data"
+                Case "Import Host Data"
                     cmdImport()
                 Case "About"
                     ShowAbout()

@@ -215,8 +215,8 @@ Partial Public Class frmMain
         Dim fileCount As Integer
         Dim strFiles() As String
         Dim i As Integer
-        Dim mys() As String
-        Dim myx() As String
+        Dim nameFields() As String
+        Dim otherFields() As String
         Dim n As Integer
         Dim j As Integer
         Try
@@ -224,7 +224,7 @@ Partial Public Class frmMain
             ' name contains Prefix, so the loop below does nothing.
             strFiles = New String(objDI.GetFileSystemInfos.Length) {}
             fileCount = -1
-            ' This loop leaves _fileObject holding the last entry enumerated. FileStuff reads that
+            ' This loop leaves _fileObject holding the last entry enumerated. AddFileRow reads that
             ' value.
             For Each _fileObject In objDI.GetFileSystemInfos
                 If _fileObject.Name.Contains(Prefix) Then
@@ -238,24 +238,24 @@ Partial Public Class frmMain
 
             '''' Working Loops For Array
             For i = fileCount To 1 Step -1
-                mys = strFiles(i).Split("_"c)
+                nameFields = strFiles(i).Split("_"c)
                 ' Only names with at least four "_" fields are grouped, keyed on field index 2. If
                 ' an earlier name has fewer fields, indexing it throws, and the empty Catch ends
                 ' the whole pass.
-                If mys.GetUpperBound(0) > 2 Then
+                If nameFields.GetUpperBound(0) > 2 Then
                     For n = 0 To i - 1
-                        myx = strFiles(n).Split("_"c)
-                        If mys(2) = myx(2) Then
+                        otherFields = strFiles(n).Split("_"c)
+                        If nameFields(2) = otherFields(2) Then
                             ' Files between the first match n and i that share field 2 are
                             ' deleted, with i itself excluded. File n and file i are kept.
                             j = n + 1
-                            myx = strFiles(j).Split("_"c)
-                            Do While mys(2) = myx(2) And j < i
+                            otherFields = strFiles(j).Split("_"c)
+                            Do While nameFields(2) = otherFields(2) And j < i
                                 ' Directory must end with a path separator, because the name is
                                 ' appended directly.
                                 File.Delete(Directory & strFiles(j))
                                 j += 1
-                                myx = strFiles(j).Split("_"c)
+                                otherFields = strFiles(j).Split("_"c)
                             Loop
                             ' The scan resumes below n. Files from n up to i are not compared
                             ' again.
@@ -312,7 +312,7 @@ Partial Public Class frmMain
         Public Port As String
     End Structure
     Private Delegate Sub UpdateUIHandler(ByVal EventIn As String, ByVal Value As String)
-    Public Sub FileStuff()
+    Public Sub AddFileRow()
         ' Columns are added on every call. The row uses _fileObject as last set by
         ' ClearOldDataFiles, with HASH empty and both flags False.
         _DTFiles.Columns.Add("FileName", System.Type.GetType("System.String"))
@@ -371,8 +371,8 @@ Partial Public Class frmMain
         ' Parallel arrays: key, user and count at the same index. iIndex is the last used index
         ' and -1 means no groups. Each array starts with length 1, so the first group needs no
         ' ReDim.
-        Dim myProcessCounts(0) As String
-        Dim myportCounts(0) As String
+        Dim groupNames(0) As String
+        Dim groupUsers(0) As String
         Dim iIndex As Integer
         Dim iCount(0) As Integer
         Dim iFound As Boolean
@@ -405,7 +405,7 @@ Partial Public Class frmMain
             For i = 0 To iIndex
                 Select Case LogType
                     Case "showpdf_nd"
-                        If myProcessCounts(i) = mydataRows(j)("Named_Dest").ToString Then
+                        If groupNames(i) = mydataRows(j)("Named_Dest").ToString Then
                             iFound = True
                             iCount(i) += 1
                             Exit For
@@ -413,13 +413,13 @@ Partial Public Class frmMain
                     ' For noadobe, groups are matched on User. Column 0 shows the CID of the first
                     ' row in each group.
                     Case "noadobe"
-                        If myportCounts(i) = mydataRows(j)("User").ToString Then
+                        If groupUsers(i) = mydataRows(j)("User").ToString Then
                             iFound = True
                             iCount(i) += 1
                             Exit For
                         End If
                     Case Else
-                        If myProcessCounts(i) = mydataRows(j)("Name").ToString Then
+                        If groupNames(i) = mydataRows(j)("Name").ToString Then
                             iFound = True
                             iCount(i) += 1
                             Exit For
@@ -430,22 +430,22 @@ Partial Public Class frmMain
             If iFound = False Then
                 iIndex += 1
                 If iIndex > 0 Then
-                    ReDim Preserve myProcessCounts(iIndex)
-                    ReDim Preserve myportCounts(iIndex)
+                    ReDim Preserve groupNames(iIndex)
+                    ReDim Preserve groupUsers(iIndex)
                     ReDim Preserve iCount(iIndex)
                 End If
                 Select Case LogType
                     Case "showpdf_nd"
-                        myProcessCounts(iIndex) = mydataRows(j)("Named_Dest").ToString
-                        myportCounts(iIndex) = mydataRows(j)("User").ToString
+                        groupNames(iIndex) = mydataRows(j)("Named_Dest").ToString
+                        groupUsers(iIndex) = mydataRows(j)("User").ToString
                     Case "noadobe"
-                        ' The User value is matched against myportCounts, which is why the CID
+                        ' The User value is matched against groupUsers, which is why the CID
                         ' goes into the first column here.
-                        myProcessCounts(iIndex) = mydataRows(j)("CID").ToString
-                        myportCounts(iIndex) = mydataRows(j)("User").ToString
+                        groupNames(iIndex) = mydataRows(j)("CID").ToString
+                        groupUsers(iIndex) = mydataRows(j)("User").ToString
                     Case Else
-                        myProcessCounts(iIndex) = mydataRows(j)("Name").ToString
-                        myportCounts(iIndex) = mydataRows(j)("User").ToString
+                        groupNames(iIndex) = mydataRows(j)("Name").ToString
+                        groupUsers(iIndex) = mydataRows(j)("User").ToString
                 End Select
 
                 iCount(iIndex) += 1
@@ -458,10 +458,10 @@ Partial Public Class frmMain
         qgLog.Visible = False
         For j = 0 To iIndex
             qgLog.AddRow()
-            qgLog.SetCellValue(0, j, myProcessCounts(j))
+            qgLog.SetCellValue(0, j, groupNames(j))
             qgLog.SetCellValue(2, j, iCount(j))
             dTotal += iCount(j)
-            qgLog.SetCellValue(1, j, myportCounts(j))
+            qgLog.SetCellValue(1, j, groupUsers(j))
         Next
         qgLog.Visible = True
         ' The total equals the number of rows that matched the filter.
@@ -479,14 +479,8 @@ Partial Public Class frmMain
     Private Sub BuildCIDList()
         Dim myString As String
         Dim mydataRows() As DataRow
-        Dim myProcessCounts(0) As String
-        Dim iIndex As Integer
-        Dim iCount(0) As Integer
-        Dim iFound As Boolean
-        Dim i, j As Integer
+        Dim j As Integer
         _LogFile.SetupFile(TELTANORGlobal.TELTANORPathDataRoot & "\GalveFenData\GalveFen_0Doc")
-        iIndex = -1
-        iFound = False
         myString = ""
         ' An empty filter returns every row.
         mydataRows = _LogFile.Data.Select(myString)
