@@ -308,13 +308,13 @@ Public Class DocFile
     ''' "*NONE*" for either argument matches any value. An error on any row ends the loop, and the
     ''' rows deleted before it stay deleted. The file is not saved here.
     ''' </summary>
-    Public Sub ClearOldLogInfo(Optional ByVal cusserver As String = "*NONE*", Optional ByVal cusport As String = "*NONE*")
+    Public Sub ClearOldLogInfo(Optional ByVal cuscid As String = "*NONE*", Optional ByVal cusport As String = "*NONE*")
         Dim deletecnt As Integer = 0
         Dim count As Integer
         MsgBox("ClearOldLogInfo Logfile rows>" & _ds.Tables("Data").Rows.Count)
         For count = _ds.Tables("Data").Rows.Count - 1 To 0 Step -1
             Try
-                If (_ds.Tables("Data").Rows(count)("CID").ToString = cusserver Or cusserver = "*NONE*") And (_ds.Tables("Data").Rows(count)("Port").ToString = cusport Or cusport = "*NONE*") Then
+                If (_ds.Tables("Data").Rows(count)("CID").ToString = cuscid Or cuscid = "*NONE*") And (_ds.Tables("Data").Rows(count)("Port").ToString = cusport Or cusport = "*NONE*") Then
                     Try
                         _ds.Tables("Data").Rows(count).Delete()
                         deletecnt = deletecnt + 1
